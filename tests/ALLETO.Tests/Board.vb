@@ -1,0 +1,59 @@
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Drives the program as its user and the board would: the main window as the start creates it,
+''' events raised on the pages' own controls, the commands the link queued and the board's answers.
+''' </summary>
+Module Board
+
+    Function MainWindow() As frmJALNODEXMain
+        Dim main As frmJALNODEXMain = ALLETO.My.MyProject.Forms.frmJALNODEXMain
+        If Not main.Visible Then main.Show()
+        Return main
+    End Function
+
+    ''' <summary>
+    ''' Closes every page, then starts again with nothing queued and no parameters held.
+    ''' </summary>
+    Sub Restart()
+        For Each page As Form In MainWindow().MdiChildren
+            page.Close()
+        Next
+        CommandQueue.Clear()
+        Array.Clear(eepromparameters, 0, eepromparameters.Length)
+        sizeofparameters = 0
+        SkipSave = False
+        ModbusRegistersReady = False
+    End Sub
+
+    ''' <summary>
+    ''' Raises a control's event through its own On method, as a user's action would.
+    ''' </summary>
+    Sub Raise(control As Object, eventName As String, Optional args As EventArgs = Nothing)
+        If args Is Nothing Then args = EventArgs.Empty
+        control.GetType().GetMethod("On" & eventName, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, {args.GetType()}, Nothing).Invoke(control, {args})
+    End Sub
+
+    ''' <summary>
+    ''' Takes what the link queued, oldest first.
+    ''' </summary>
+    Function Sent() As String()
+        Dim lines() As String = CommandQueue.ToArray()
+        CommandQueue.Clear()
+        Return lines
+    End Function
+
+    ''' <summary>
+    ''' The board's RP answer with the given index, value pairs and every other parameter 0.
+    ''' </summary>
+    Sub AnswerRP(ParamArray pairs() As Integer)
+        Dim p(255) As Integer
+        For i As Integer = 0 To pairs.Length - 1 Step 2
+            p(pairs(i)) = pairs(i + 1)
+        Next
+        ParseLine("RP 256 " & String.Join(" ", p))
+    End Sub
+
+End Module
