@@ -3,7 +3,7 @@ Imports ALLETO.Gen2_Objects
 Partial Public Class frmConfiguration
     Inherits System.Windows.Forms.Form
 
-    Private Sub Configuration_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Configuration_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Setting MdiParent throws ArgumentException unless the main form is an MDI container, so
         ' this must stay the first step.
         MdiParent = My.Forms.frmJALNODEXMain

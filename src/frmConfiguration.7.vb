@@ -1228,6 +1228,29 @@ Partial Class frmConfiguration
         End Select
 
 
+        SetModelSize()
+        SetModelFunction()
+        SetModelRefrigerant()
+
+        ' This runs after every per-series rule, so in debug mode it overrides them and turns on
+        ' all optional device buttons. It must stay last for that to hold. WattnodeEnableButton is
+        ' set only here.
+        If (DebugManualTemps) Then
+            BAPISTAT4EnableButton.Enabled = True
+            WattnodeEnableButton.Enabled = True
+            LocalEEVEnableButton.Enabled = True
+            RemoteEEVEnableButton.Enabled = True
+            ODflowmeterEnableButton.Enabled = True
+            IDflowmeterEnableButton.Enabled = True
+            R454bDetectorEnableButton.Enabled = True
+            P2057DisplayEnableButton.Enabled = True
+
+        End If
+
+
+    End Sub
+
+    Sub SetModelSize()
         ' eepromparameters(1) is the size code. Codes 28 and up are treated as unreadable: nothing
         ' is selected and the label turns red. Otherwise the list text is compared as a number
         ' with the model_size entry. If model_size returns 65 and the list is 25, 45, 55, 65, 75,
@@ -1252,8 +1275,9 @@ Partial Class frmConfiguration
             ModelSizeDropBox.SelectedIndex = -1
             ModelSizeLabel.ForeColor = Color.Red
         End If
+    End Sub
 
-
+    Sub SetModelFunction()
         ' Function codes 7 and up are treated as unreadable. Otherwise the item text must equal
         ' model_function's string exactly, so renaming a list entry such as "T - Pool Heat" stops
         ' that code from being selected.
@@ -1270,8 +1294,9 @@ Partial Class frmConfiguration
             ModelFunctionDropBox.SelectedIndex = -1
             ModelFunctionLabel.ForeColor = Color.Red
         End If
+    End Sub
 
-
+    Sub SetModelRefrigerant()
         ' Refrigerant codes 9 and up are treated as unreadable. Matching is by exact text, so
         ' combined entries like "R410a/R134a" only match when model_refrigerant returns that same
         ' combined string.
@@ -1288,22 +1313,5 @@ Partial Class frmConfiguration
             RefrigerantTypeDropBox.SelectedIndex = -1
             RefrigerantTypeLabel.ForeColor = Color.Red
         End If
-
-        ' This runs after every per-series rule, so in debug mode it overrides them and turns on
-        ' all optional device buttons. It must stay last for that to hold. WattnodeEnableButton is
-        ' set only here.
-        If (DebugManualTemps) Then
-            BAPISTAT4EnableButton.Enabled = True
-            WattnodeEnableButton.Enabled = True
-            LocalEEVEnableButton.Enabled = True
-            RemoteEEVEnableButton.Enabled = True
-            ODflowmeterEnableButton.Enabled = True
-            IDflowmeterEnableButton.Enabled = True
-            R454bDetectorEnableButton.Enabled = True
-            P2057DisplayEnableButton.Enabled = True
-
-        End If
-
-
     End Sub
 End Class

@@ -68,7 +68,7 @@ Partial Public Class frmConfiguration
         DelaySendReadParametersTimer.Enabled = True
     End Sub
 
-    Private Sub DelaySendReadParametersTimer_Tick(sender As Object, e As EventArgs)
+    Private Sub DelaySendReadParametersTimer_Tick(sender As Object, e As EventArgs) Handles DelaySendReadParametersTimer.Tick
         SendReadParameters()
         DelaySendReadParametersTimer.Enabled = False
     End Sub
@@ -174,7 +174,7 @@ Partial Public Class frmConfiguration
     ''' <summary>
     ''' Reads at once, without the 3 s delay used after edits.
     ''' </summary>
-    Private Sub ParametersLED_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub ParametersLED_DoubleClick(sender As Object, e As EventArgs) Handles ParametersLED.DoubleClick
         SendReadParameters()
     End Sub
 End Class

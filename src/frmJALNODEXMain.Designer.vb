@@ -9,6 +9,7 @@ Partial Class frmJALNODEXMain
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
+        Me.ConfigurationToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.MODBUSToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.DebugModeToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.Water_LinesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -31,8 +32,13 @@ Partial Class frmJALNODEXMain
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MODBUSToolStripMenuItem, Me.DebugModeToolStripMenuItem, Me.Water_LinesToolStripMenuItem, Me.WaterLinesGraphToolStripMenuItem, Me.WattnodePowerMeterToolStripMenuItem, Me.LeakDetectorGraphToolStripMenuItem, Me.InputPowerGraphToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ConfigurationToolStripMenuItem, Me.MODBUSToolStripMenuItem, Me.DebugModeToolStripMenuItem, Me.Water_LinesToolStripMenuItem, Me.WaterLinesGraphToolStripMenuItem, Me.WattnodePowerMeterToolStripMenuItem, Me.LeakDetectorGraphToolStripMenuItem, Me.InputPowerGraphToolStripMenuItem})
         Me.MenuStrip1.Name = "MenuStrip1"
+        '
+        'ConfigurationToolStripMenuItem
+        '
+        Me.ConfigurationToolStripMenuItem.Name = "ConfigurationToolStripMenuItem"
+        Me.ConfigurationToolStripMenuItem.Text = "Configuration"
         '
         'MODBUSToolStripMenuItem
         '
@@ -153,6 +159,7 @@ Partial Class frmJALNODEXMain
     End Sub
 
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents ConfigurationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MODBUSToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DebugModeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Water_LinesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

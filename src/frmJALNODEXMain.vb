@@ -11,6 +11,11 @@ Public Class frmJALNODEXMain
         PortBox.Items.AddRange(IO.Ports.SerialPort.GetPortNames())
     End Sub
 
+    Private Sub ConfigurationToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ConfigurationToolStripMenuItem.Click
+        frmConfiguration.MdiParent = Me
+        frmConfiguration.Show()
+    End Sub
+
     Private Sub MODBUSToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MODBUSToolStripMenuItem.Click
         ' Made a child before it is shown: under Mono a shown window made a child in its Load
         ' stays behind as a stale top-level window.
@@ -67,6 +72,7 @@ Public Class frmJALNODEXMain
         rxstatelabel.Text = LastLine
         For Each page As Form In MdiChildren
             If TypeOf page Is frmModbusGeneric Then CType(page, frmModbusGeneric).UpdateForm()
+            If TypeOf page Is frmConfiguration Then CType(page, frmConfiguration).UpdateForm()
         Next
     End Sub
 

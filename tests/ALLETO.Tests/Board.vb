@@ -15,6 +15,14 @@ Module Board
     End Function
 
     ''' <summary>
+    ''' Opens a page from the main window's menu item, as its user would.
+    ''' </summary>
+    Function Open(Of T As Form)(item As ToolStripMenuItem) As T
+        item.PerformClick()
+        Return MainWindow().MdiChildren.OfType(Of T)().Single()
+    End Function
+
+    ''' <summary>
     ''' Closes every page, then starts again with nothing queued and no parameters held.
     ''' </summary>
     Sub Restart()

@@ -9,8 +9,7 @@ Public Class ModbusPageTests
     Public Sub New()
         Restart()
         Main = MainWindow()
-        Main.MODBUSToolStripMenuItem.PerformClick()
-        Page = Main.MdiChildren.OfType(Of frmModbusGeneric)().Single()
+        Page = Open(Of frmModbusGeneric)(Main.MODBUSToolStripMenuItem)
         Sent()
     End Sub
 
