@@ -5,7 +5,7 @@ Partial Public Class frmConfiguration
     '                       DROP BOX JUMPER FUNCTIONS
     '                               BIT 6
     '--------------------------------------------------------------------------
-    Private Sub JumperPriority_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub JumperPriority_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AirHydPriorityDropBox.SelectionChangeCommitted
         Dim Value As UInt16
         If AirHydPriorityDropBox.SelectedIndex = 1 Then
             Value = SetBitParameter(6, 0)    'set bit 0
@@ -21,7 +21,7 @@ Partial Public Class frmConfiguration
     ''' Bit 1 of P6 and bit 8 of P9 (HTS) are set for index 1 and cleared otherwise. Bit 9 of P9
     ''' (CTS) is set for every selection.
     ''' </summary>
-    Private Sub JumperTanks_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub JumperTanks_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumberOfTanksDropBox.SelectionChangeCommitted
         Dim Value As UInt16
         If NumberOfTanksDropBox.SelectedIndex = 1 Then
             Value = SetBitParameter(6, 1)      'set bit 1
@@ -59,7 +59,7 @@ Partial Public Class frmConfiguration
     '                       DROP BOX JUMPER FUNCTIONS
     '                               BIT 3
     '--------------------------------------------------------------------------
-    Private Sub JumperS2_AUTO_A_TF_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub JumperS2_AUTO_A_TF_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles S2_AUTO_A_TFDropBox.SelectionChangeCommitted
         Dim Value As UInt16
         ' Index 0 sets P7 bit 3. The other choice clears it and also sets P23 to 0.
         If S2_AUTO_A_TFDropBox.SelectedIndex = 0 Then
@@ -76,7 +76,7 @@ Partial Public Class frmConfiguration
     '                       DROP BOX JUMPER FUNCTIONS
     '                            BIT 10 Program Mode
     '--------------------------------------------------------------------------
-    Private Sub JumperPC_Rejection_Mode_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub JumperPC_Rejection_Mode_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PC_Rejection_ModeDropBox.SelectionChangeCommitted
         Dim Value As UInt16
         If PC_Rejection_ModeDropBox.SelectedIndex = 0 Then
             Value = ClearBitParameter(6, 10)    'clear bit 10
@@ -105,7 +105,7 @@ Partial Public Class frmConfiguration
     '                       DROP BOX JUMPER FUNCTIONS
     '                               BIT 8
     '--------------------------------------------------------------------------
-    Private Sub JumperHeatPumpChiller_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub JumperHeatPumpChiller_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HeatPumpChillerDropBox.SelectionChangeCommitted
         Dim Value As UInt16
         ' Index 1 sets bit 8 of P6 and the other choice clears it. Either way P4 is set to 8.
         If HeatPumpChillerDropBox.SelectedIndex = 1 Then
@@ -153,7 +153,7 @@ Partial Public Class frmConfiguration
     '                       DROP BOX JUMPER FUNCTIONS
     '                               BIT 2
     '--------------------------------------------------------------------------
-    Private Sub JumperOutdoorTempSensor_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub JumperOutdoorTempSensor_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OutdoorTempSensorDropBox.SelectionChangeCommitted
         Dim Value As UInt16
         If OutdoorTempSensorDropBox.SelectedIndex = 0 Then
             Value = SetBitParameter(9, 2)    'set bit 2
@@ -168,7 +168,7 @@ Partial Public Class frmConfiguration
     '                       DROP BOX JUMPER FUNCTIONS
     '                               BIT 7
     '--------------------------------------------------------------------------
-    Private Sub JumperHYD_AUX_Defrost_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub JumperHYD_AUX_Defrost_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HydAuxDefrostDropBox.SelectionChangeCommitted
         Dim Value As UInt16
         If HydAuxDefrostDropBox.SelectedIndex = 0 Then
             Value = SetBitParameter(7, 7)    'set bit 7
@@ -184,7 +184,7 @@ Partial Public Class frmConfiguration
     '                               BIT 11
     '
     '***************************************************************************
-    Private Sub JumperSummerSetback_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub JumperSummerSetback_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SummerSetbackDropBox.SelectionChangeCommitted
         Dim Value As UInt16
         If SummerSetbackDropBox.SelectedIndex = 0 Then
             Value = SetBitParameter(6, 11)    'set bit 11
@@ -200,7 +200,7 @@ Partial Public Class frmConfiguration
     '                       CHECKBOX JUMPER FUNCTIONS
     '
     '***************************************************************************
-    Private Sub Stage1EnableChkBox_Click(sender As Object, e As EventArgs)
+    Private Sub Stage1EnableChkBox_Click(sender As Object, e As EventArgs) Handles Stage1EnableChkBox.Click
         Stage1Enable()
     End Sub
     Sub Stage1Enable()
@@ -233,7 +233,7 @@ Partial Public Class frmConfiguration
         SendReadParameters()
     End Sub
 
-    Private Sub Stage2EnableChkBox_Click(sender As Object, e As EventArgs)
+    Private Sub Stage2EnableChkBox_Click(sender As Object, e As EventArgs) Handles Stage2EnableChkBox.Click
         Stage2Enable()
     End Sub
     Sub Stage2Enable()
@@ -260,7 +260,7 @@ Partial Public Class frmConfiguration
     '--------------------------------------------------------------------------
     '                           P32
     '--------------------------------------------------------------------------
-    Private Sub OutdoorFluidType_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OutdoorFluidType_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OutdoorFluidTypeDropBox.SelectionChangeCommitted
 
         ' P32 stores the list position, so the order of the fluid type list is the stored code.
         ' The same applies to P30.
@@ -272,7 +272,7 @@ Partial Public Class frmConfiguration
     '--------------------------------------------------------------------------
     '                           P33
     '--------------------------------------------------------------------------
-    Private Sub OutdoorFluidMix_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OutdoorFluidMix_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OutdoorFluidMixDropBox.SelectionChangeCommitted
 
         ' The mix parameter takes the selected item itself, not its index, so the mix list items
         ' must convert to numbers.
@@ -283,7 +283,7 @@ Partial Public Class frmConfiguration
     '--------------------------------------------------------------------------
     '                           P30
     '--------------------------------------------------------------------------
-    Private Sub IndoorFluidType_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub IndoorFluidType_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IndoorFluidTypeDropBox.SelectionChangeCommitted
 
         ChangeParameterValue(30, IndoorFluidTypeDropBox.SelectedIndex)
         SendReadParameters()
@@ -292,7 +292,7 @@ Partial Public Class frmConfiguration
     '--------------------------------------------------------------------------
     '                           P31
     '--------------------------------------------------------------------------
-    Private Sub IndoorFluidMix_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub IndoorFluidMix_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IndoorFluidMixDropBox.SelectionChangeCommitted
 
         ChangeParameterValue(31, IndoorFluidMixDropBox.SelectedItem)
         SendReadParameters()
@@ -330,7 +330,7 @@ Partial Public Class frmConfiguration
 
     End Sub
 
-    Private Sub BACNetMaxInfoFramesDropBox_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BACNetMaxInfoFramesDropBox_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BACNetMaxInfoFramesDropBox.SelectionChangeCommitted
         ChangeParameterValue(88, BACNetMaxInfoFramesDropBox.SelectedItem)
         SendReadParameters()
     End Sub
@@ -447,7 +447,7 @@ Partial Public Class frmConfiguration
     End Sub
 
 
-    Private Sub PM1EnableButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PM1EnableButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PM1EnableButton.Click
         Dim Value As UInt16
 
         ' Each click flips P8 bit 0 from its stored value, so two clicks restore it. The other
@@ -458,7 +458,7 @@ Partial Public Class frmConfiguration
 
     End Sub
 
-    Private Sub PM2EnableButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PM2EnableButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PM2EnableButton.Click
         Dim Value As UInt16
 
         Value = ToggleBitParameter(8, 1)
@@ -468,7 +468,7 @@ Partial Public Class frmConfiguration
     End Sub
 
 
-    Private Sub ODFLOEnableButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ODFLOEnableButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ODFLOEnableButton.Click
         Dim Value As UInt16
 
         Value = ToggleBitParameter(8, 2)
@@ -478,7 +478,7 @@ Partial Public Class frmConfiguration
     End Sub
 
 
-    Private Sub IDFLOEnableButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub IDFLOEnableButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IDFLOEnableButton.Click
         Dim Value As UInt16
 
         Value = ToggleBitParameter(8, 3)
@@ -488,7 +488,7 @@ Partial Public Class frmConfiguration
     End Sub
 
 
-    Private Sub O_INEnableButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub O_INEnableButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles O_INEnableButton.Click
         Dim Value As UInt16
 
         Value = ToggleBitParameter(9, 6)
@@ -498,7 +498,7 @@ Partial Public Class frmConfiguration
     End Sub
 
 
-    Private Sub O_OUTEnableButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub O_OUTEnableButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles O_OUTEnableButton.Click
         Dim Value As UInt16
 
         Value = ToggleBitParameter(9, 7)
@@ -508,7 +508,7 @@ Partial Public Class frmConfiguration
     End Sub
 
 
-    Private Sub I_INEnableButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub I_INEnableButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles I_INEnableButton.Click
         Dim Value As UInt16
 
         Value = ToggleBitParameter(9, 4)
@@ -518,7 +518,7 @@ Partial Public Class frmConfiguration
     End Sub
 
 
-    Private Sub I_OUTEnableButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub I_OUTEnableButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles I_OUTEnableButton.Click
         Dim Value As UInt16
 
         Value = ToggleBitParameter(9, 5)
@@ -528,7 +528,7 @@ Partial Public Class frmConfiguration
     End Sub
 
 
-    Private Sub CM1EnableButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CM1EnableButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CM1EnableButton.Click
         Dim Value As UInt16
 
         Value = ToggleBitParameter(8, 4)
@@ -538,7 +538,7 @@ Partial Public Class frmConfiguration
     End Sub
 
 
-    Private Sub CM2EnableButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CM2EnableButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CM2EnableButton.Click
         Dim Value As UInt16
 
         Value = ToggleBitParameter(8, 5)
@@ -548,7 +548,7 @@ Partial Public Class frmConfiguration
     End Sub
 
 
-    Private Sub C1StatusEnableButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub C1StatusEnableButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles C1StatusEnableButton.Click
         Dim Value As UInt16
 
         Value = ToggleBitParameter(8, 6)
@@ -558,7 +558,7 @@ Partial Public Class frmConfiguration
     End Sub
 
 
-    Private Sub C2StatusEnableButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub C2StatusEnableButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles C2StatusEnableButton.Click
         Dim Value As UInt16
 
         Value = ToggleBitParameter(8, 7)

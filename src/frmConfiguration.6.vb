@@ -175,7 +175,7 @@ Partial Public Class frmConfiguration
         DelayChangeReadParameters()
     End Sub
 
-    Private Sub HeatCoolDelay_MouseUp(sender As Object, e As EventArgs)
+    Private Sub HeatCoolDelay_MouseUp(sender As Object, e As EventArgs) Handles HeatCoolDelay.MouseUp
         DelayChangeReadParameters()
     End Sub
 
@@ -183,7 +183,7 @@ Partial Public Class frmConfiguration
         DelayChangeReadParameters()
     End Sub
 
-    Private Sub HPS_SCDelayHeat_MouseUp(sender As Object, e As EventArgs)
+    Private Sub HPS_SCDelayHeat_MouseUp(sender As Object, e As EventArgs) Handles HPS_SCDelayHeat.MouseUp
         DelayChangeReadParameters()
     End Sub
 
@@ -191,51 +191,51 @@ Partial Public Class frmConfiguration
         DelayChangeReadParameters()
     End Sub
 
-    Private Sub HPS_SCDelayCool_MouseUp(sender As Object, e As EventArgs)
+    Private Sub HPS_SCDelayCool_MouseUp(sender As Object, e As EventArgs) Handles HPS_SCDelayCool.MouseUp
         DelayChangeReadParameters()
     End Sub
 
-    Private Sub ODFLO_SCDelay_MouseUp(sender As Object, e As EventArgs)
+    Private Sub ODFLO_SCDelay_MouseUp(sender As Object, e As EventArgs) Handles ODFLO_SCDelay.MouseUp
         DelayChangeReadParameters()
     End Sub
 
-    Private Sub IDFLO_SCDelay_MouseUp(sender As Object, e As EventArgs)
+    Private Sub IDFLO_SCDelay_MouseUp(sender As Object, e As EventArgs) Handles IDFLO_SCDelay.MouseUp
         DelayChangeReadParameters()
     End Sub
 
-    Private Sub CM_SCDelay_MouseUp(sender As Object, e As EventArgs)
+    Private Sub CM_SCDelay_MouseUp(sender As Object, e As EventArgs) Handles CM_SCDelay.MouseUp
         DelayChangeReadParameters()
     End Sub
 
-    Private Sub CM_MAX_COUNT_MouseUp(sender As Object, e As EventArgs)
+    Private Sub CM_MAX_COUNT_MouseUp(sender As Object, e As EventArgs) Handles CMMaxCount.MouseUp
         DelayChangeReadParameters()
     End Sub
 
-    Private Sub CMCountReduceTime_MouseUp(sender As Object, e As EventArgs)
+    Private Sub CMCountReduceTime_MouseUp(sender As Object, e As EventArgs) Handles CMCountReduceTime.MouseUp
         DelayChangeReadParameters()
     End Sub
 
-    Private Sub CS_SCDelay_MouseUp(sender As Object, e As EventArgs)
+    Private Sub CS_SCDelay_MouseUp(sender As Object, e As EventArgs) Handles CS_SCDelay.MouseUp
         DelayChangeReadParameters()
     End Sub
 
-    Private Sub CS_MAX_COUNT_MouseUp(sender As Object, e As EventArgs)
+    Private Sub CS_MAX_COUNT_MouseUp(sender As Object, e As EventArgs) Handles CSMaxCount.MouseUp
         DelayChangeReadParameters()
     End Sub
 
-    Private Sub CSCountReduceTime_MouseUp(sender As Object, e As EventArgs)
+    Private Sub CSCountReduceTime_MouseUp(sender As Object, e As EventArgs) Handles CSCountReduceTime.MouseUp
         DelayChangeReadParameters()
     End Sub
 
-    Private Sub PM_SCDelay_MouseUp(sender As Object, e As EventArgs)
+    Private Sub PM_SCDelay_MouseUp(sender As Object, e As EventArgs) Handles PM_SCDelay.MouseUp
         DelayChangeReadParameters()
     End Sub
 
-    Private Sub PM_MAX_COUNT_MouseUp(sender As Object, e As EventArgs)
+    Private Sub PM_MAX_COUNT_MouseUp(sender As Object, e As EventArgs) Handles PMMaxCount.MouseUp
         DelayChangeReadParameters()
     End Sub
 
-    Private Sub PMCountReduceTime_MouseUp(sender As Object, e As EventArgs)
+    Private Sub PMCountReduceTime_MouseUp(sender As Object, e As EventArgs) Handles PMCountReduceTime.MouseUp
         DelayChangeReadParameters()
     End Sub
 
@@ -247,27 +247,27 @@ Partial Public Class frmConfiguration
         DelayChangeReadParameters()
     End Sub
 
-    Private Sub HPS_MAX_COUNT_MouseUp(sender As Object, e As EventArgs)
+    Private Sub HPS_MAX_COUNT_MouseUp(sender As Object, e As EventArgs) Handles HPSMaxCount.MouseUp
         DelayChangeReadParameters()
     End Sub
 
-    Private Sub HPSCountReduceTime_MouseUp(sender As Object, e As EventArgs)
+    Private Sub HPSCountReduceTime_MouseUp(sender As Object, e As EventArgs) Handles HPSCountReduceTime.MouseUp
         DelayChangeReadParameters()
     End Sub
 
-    Private Sub ODFLO_MAX_COUNT_MouseUp(sender As Object, e As EventArgs)
+    Private Sub ODFLO_MAX_COUNT_MouseUp(sender As Object, e As EventArgs) Handles ODFLOMaxCount.MouseUp
         DelayChangeReadParameters()
     End Sub
 
-    Private Sub ODFLOCountReduceTime_MouseUp(sender As Object, e As EventArgs)
+    Private Sub ODFLOCountReduceTime_MouseUp(sender As Object, e As EventArgs) Handles ODFLOCountReduceTime.MouseUp
         DelayChangeReadParameters()
     End Sub
 
-    Private Sub IDFLO_MAX_COUNT_MouseUp(sender As Object, e As EventArgs)
+    Private Sub IDFLO_MAX_COUNT_MouseUp(sender As Object, e As EventArgs) Handles IDFLOMaxCount.MouseUp
         DelayChangeReadParameters()
     End Sub
 
-    Private Sub IDFLOCountReduceTime_MouseUp(sender As Object, e As EventArgs)
+    Private Sub IDFLOCountReduceTime_MouseUp(sender As Object, e As EventArgs) Handles IDFLOCountReduceTime.MouseUp
         DelayChangeReadParameters()
     End Sub
 
@@ -279,15 +279,15 @@ Partial Public Class frmConfiguration
         DelayChangeReadParameters()
     End Sub
 
-    Private Sub ODFLOIgnoreOnStart_MouseUp(sender As Object, e As EventArgs)
+    Private Sub ODFLOIgnoreOnStart_MouseUp(sender As Object, e As EventArgs) Handles ODFLOIgnoreOnStart.MouseUp
         DelayChangeReadParameters()
     End Sub
 
-    Private Sub IDFLOIgnoreOnStart_MouseUp(sender As Object, e As EventArgs)
+    Private Sub IDFLOIgnoreOnStart_MouseUp(sender As Object, e As EventArgs) Handles IDFLOIgnoreOnStart.MouseUp
         DelayChangeReadParameters()
     End Sub
 
-    Private Sub WV_Delay_MouseUp(sender As Object, e As EventArgs)
+    Private Sub WV_Delay_MouseUp(sender As Object, e As EventArgs) Handles WV_Delay.MouseUp
         DelayChangeReadParameters()
     End Sub
 

@@ -17,7 +17,7 @@ Partial Public Class frmConfiguration
     ''' Every field is sent, changed or not. Each number is the board's parameter index for the
     ''' control beside it, so a pair must never be split or swapped.
     ''' </summary>
-    Private Sub DelayChangeReadParametersTimer_Tick(sender As Object, e As EventArgs)
+    Private Sub DelayChangeReadParametersTimer_Tick(sender As Object, e As EventArgs) Handles DelayChangeReadParametersTimer.Tick
 
         ChangeParameterValue(203, DischargeControl.Text)
         ChangeParameterValue(34, ShortCycleDelay.Text)

@@ -115,6 +115,14 @@ Partial Public Class frmConfiguration
     End Sub
 
     ''' <summary>
+    ''' Mono's ContainerControl.Validate is not implemented. Enter in a box calls this instead: the
+    ''' focus moves on, which raises the box's Validating.
+    ''' </summary>
+    Public Shadows Function Validate() As Boolean
+        Return SelectNextControl(ActiveControl, True, True, True, True)
+    End Function
+
+    ''' <summary>
     ''' Shows a parameter in a NumericUpDown, held within the control's own limits.
     ''' </summary>
     Private Sub ShowValue(ByVal box As NumericUpDown, ByVal index As Integer)
@@ -123,6 +131,44 @@ Partial Public Class frmConfiguration
 
     Private Sub ShowLED(ByVal led As PictureBox, ByVal index As Integer, ByVal bit As Integer)
         led.Image = If(CheckBitParameter(index, bit), GrnOn16.Image, GrnOff16.Image)
+    End Sub
+
+    '--------------------------------------------------------------------------
+    '                   MODEL SIZE P1, FUNCTION P2, REFRIGERANT P3,
+    '                       STAGES P11, EEV STEPS P97
+    '--------------------------------------------------------------------------
+    ' Each code is the one whose model table entry the chosen item shows; an item with no code
+    ' writes nothing.
+    Private Sub ModelSizeDropBox_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ModelSizeDropBox.SelectionChangeCommitted
+        Dim code As Integer = Array.IndexOf(model_size, CUShort(Val(ModelSizeDropBox.SelectedItem)))
+        If code >= 0 Then ChangeParameterValue(1, code)
+        SendReadParameters()
+    End Sub
+
+    Private Sub ModelFunctionDropBox_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ModelFunctionDropBox.SelectionChangeCommitted
+        For code As Integer = 0 To 6
+            If model_function(code) = ModelFunctionDropBox.SelectedItem Then
+                ChangeParameterValue(2, code)
+                Exit For
+            End If
+        Next
+        SendReadParameters()
+    End Sub
+
+    Private Sub RefrigerantTypeDropBox_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RefrigerantTypeDropBox.SelectionChangeCommitted
+        Dim code As Integer = Array.IndexOf(model_refrigerant, RefrigerantTypeDropBox.SelectedItem)
+        If code >= 0 Then ChangeParameterValue(3, code)
+        SendReadParameters()
+    End Sub
+
+    Private Sub NumberOfStagesDropBox_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumberOfStagesDropBox.SelectionChangeCommitted
+        ChangeParameterValue(11, NumberOfStagesDropBox.SelectedIndex + 1)
+        SendReadParameters()
+    End Sub
+
+    Private Sub EEVStepsDropBox_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EEVStepsDropBox.SelectionChangeCommitted
+        ChangeParameterValue(97, Val(EEVStepsDropBox.SelectedItem))
+        SendReadParameters()
     End Sub
 
 End Class

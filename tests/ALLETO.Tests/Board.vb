@@ -23,6 +23,31 @@ Module Board
     End Function
 
     ''' <summary>
+    ''' Opens the Configuration Page from the menu and answers its read with the given parameters.
+    ''' </summary>
+    Function ConfigurationPage(ParamArray pairs() As Integer) As frmConfiguration
+        Dim page As frmConfiguration = Open(Of frmConfiguration)(MainWindow().ConfigurationToolStripMenuItem)
+        Answer(pairs)
+        Sent()
+        Return page
+    End Function
+
+    ''' <summary>
+    ''' The board's RP answer, then a tick of the link timer that shows it on the open pages.
+    ''' </summary>
+    Sub Answer(ParamArray pairs() As Integer)
+        AnswerRP(pairs)
+        Raise(MainWindow().LinkTimer, "Tick")
+    End Sub
+
+    ''' <summary>
+    ''' The value of the last write of a parameter among the lines sent.
+    ''' </summary>
+    Function LastWrite(lines() As String, index As Integer) As Integer
+        Return lines.Last(Function(line) line.StartsWith("WP " & index & " ")).Split(" "c)(2)
+    End Function
+
+    ''' <summary>
     ''' Closes every page, then starts again with nothing queued and no parameters held.
     ''' </summary>
     Sub Restart()

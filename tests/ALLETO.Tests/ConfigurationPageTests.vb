@@ -10,14 +10,6 @@ Public Class ConfigurationPageTests
         Main = MainWindow()
     End Sub
 
-    Private Function Shown(ParamArray pairs() As Integer) As frmConfiguration
-        Dim page As frmConfiguration = Open(Of frmConfiguration)(Main.ConfigurationToolStripMenuItem)
-        AnswerRP(pairs)
-        Raise(Main.LinkTimer, "Tick")
-        Sent()
-        Return page
-    End Function
-
     <Fact>
     Public Sub OpeningReadsParametersOnlyWhenNoneAreHeld()
         Dim page As frmConfiguration = Open(Of frmConfiguration)(Main.ConfigurationToolStripMenuItem)
@@ -34,7 +26,7 @@ Public Class ConfigurationPageTests
     <Fact>
     Public Sub ShowsTheBoardsConfiguration()
         Dim board() As Integer = {0, 17, 1, 8, 2, 3, 3, 6, 6, 1, 8, 1, 34, 9, 127, 25, 128, 3, 88, 6, 129, 34464, 130, 1, 83, 40000, 82, 11224, 195, 16}
-        Dim page As frmConfiguration = Shown(board)
+        Dim page As frmConfiguration = ConfigurationPage(board)
         Assert.Equal("W", page.ModelSeriesDropBox.Text)
         Assert.Equal("65", page.ModelSizeDropBox.Text)
         Assert.Equal("HACW", page.ModelFunctionDropBox.Text)
@@ -50,24 +42,23 @@ Public Class ConfigurationPageTests
         Assert.Same(page.GrnOn16.Image, page.LedODflowmeter_Enabled.Image)
         Assert.Same(page.GrnOn16.Image, Main.ParametersLED.Image)
         ' Opening skips the serial number boxes once; the next answer fills them.
-        AnswerRP(board)
-        Raise(Main.LinkTimer, "Tick")
+        Answer(board)
         Assert.Equal({"40000", "12", "24"}, {page.Ser_Num.Text, page.Ser_MM.Text, page.Ser_YY.Text})
         Assert.Empty(Sent())
     End Sub
 
     <Fact>
     Public Sub ValuesOutsideARangeAreHeldWithinIt()
-        Dim page As frmConfiguration = Shown(0, 17, 34, 9999, 57, 0)
+        Dim page As frmConfiguration = ConfigurationPage(0, 17, 34, 9999, 57, 0)
         Assert.Equal(page.ShortCycleDelay.Maximum, page.ShortCycleDelay.Value)
         Assert.Equal(page.LPS_SCDelayHeat.Minimum, page.LPS_SCDelayHeat.Value)
     End Sub
 
     <Fact>
     Public Sub ASeriesWithNoListEntryLeavesNoneSelected()
-        Dim page As frmConfiguration = Shown(0, 6)
+        Dim page As frmConfiguration = ConfigurationPage(0, 6)
         Assert.Equal(-1, page.ModelSeriesDropBox.SelectedIndex)
-        page = Shown(0, 3)
+        page = ConfigurationPage(0, 3)
         Assert.Equal("M1 Stash", page.ModelSeriesDropBox.Text)
     End Sub
 
