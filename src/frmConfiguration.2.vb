@@ -54,7 +54,7 @@ Partial Public Class frmConfiguration
             IDflowmeterConfigButton.Enabled = True
         End If
     End Sub
-    Private Sub WV_OverrideButton_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub WV_OverrideButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles WV_OverrideButton.Click
         ' Str puts a leading space before non-negative numbers, so the text carries two spaces
         ' after "WT". CStr would not add it.
         PushComd("WT", "WT " & Str(STIMERS_E.WATER_VALVE_DELAY_TIMER) & " 6")
@@ -112,7 +112,7 @@ Partial Public Class frmConfiguration
         SendReadParameters()
     End Sub
 
-    Public Sub FirmwareUpdateButton_Click(sender As Object, e As EventArgs)
+    Public Sub FirmwareUpdateButton_Click(sender As Object, e As EventArgs) Handles FirmwareUpdateButton.Click
         Firmware_Update()
     End Sub
 

@@ -46,7 +46,7 @@ Partial Public Class frmConfiguration
     End Sub
 
 
-    Private Sub PORButton_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PORButton_Click(sender As System.Object, e As System.EventArgs) Handles PORButton.Click
         POR()
     End Sub
 

@@ -78,7 +78,7 @@ Partial Public Class frmConfiguration
     ''' until a threshold is met (16 here, then 20, then 28). Each timer is stopped on entry so that
     ''' only one stage is ever running.
     ''' </summary>
-    Private Sub SendFirmwareUpdateTimer_Tick(sender As Object, e As EventArgs)
+    Private Sub SendFirmwareUpdateTimer_Tick(sender As Object, e As EventArgs) Handles SendFirmwareUpdateTimer.Tick
         SendFirmwareUpdateTimer.Enabled = False
         If FirmTimeCount >= 16 Then	'wait till timer count is = 16
             Dim Value As UInt16	'step 16 : clear dispaly 200ms
@@ -98,7 +98,7 @@ Partial Public Class frmConfiguration
         End If
     End Sub
 
-    Private Sub DisconnectTimer_Tick(sender As Object, e As EventArgs)
+    Private Sub DisconnectTimer_Tick(sender As Object, e As EventArgs) Handles DisconnectTimer.Tick
         DisconnectTimer.Enabled = False	'stop timer
         ' DisconnectTimer is first started at a count of 18, so this branch is taken on its second
         ' tick.
@@ -113,7 +113,7 @@ Partial Public Class frmConfiguration
         End If
     End Sub
 
-    Private Sub FirmwareUpdateTimer_Tick(sender As Object, e As EventArgs)
+    Private Sub FirmwareUpdateTimer_Tick(sender As Object, e As EventArgs) Handles FirmwareUpdateTimer.Tick
         Dim Title As String = "Firmware Update"
         FirmwareUpdateTimer.Enabled = False	'disable timer
         ' The count reaches 28 and the message shows; the popup is closed only here.
@@ -127,7 +127,7 @@ Partial Public Class frmConfiguration
         End If
     End Sub
 
-    Private Sub SendPORTimer_Tick(sender As Object, e As EventArgs)
+    Private Sub SendPORTimer_Tick(sender As Object, e As EventArgs) Handles SendPORTimer.Tick
         SendPORTimer.Enabled = False
         PushComd("P", "P")	'send POR
         PORDisconnectTimer.Enabled = True	'start timer to disconnect pc app
@@ -137,7 +137,7 @@ Partial Public Class frmConfiguration
     ''' PerformClick has no effect on a disabled button, so it is enabled just long enough to
     ''' disconnect. It is then disabled so the user cannot reconnect before PORTimer fires.
     ''' </summary>
-    Private Sub DisconnectTimerPOR_Tick(sender As Object, e As EventArgs)
+    Private Sub DisconnectTimerPOR_Tick(sender As Object, e As EventArgs) Handles PORDisconnectTimer.Tick
         PORDisconnectTimer.Enabled = False	'stop timer
         frmJALNODEXMain.ConnectButton.Enabled = True
         frmJALNODEXMain.ConnectButton.PerformClick()	'disconnect
@@ -145,7 +145,7 @@ Partial Public Class frmConfiguration
         PORTimer.Enabled = True	'start timer to synce pc app to Mcu and disable latching comd
     End Sub
 
-    Private Sub PORTimer_Tick(sender As Object, e As EventArgs)
+    Private Sub PORTimer_Tick(sender As Object, e As EventArgs) Handles PORTimer.Tick
         Dim Title As String = "Power On Reset"
         PORTimer.Enabled = False		'diable poring timer
         ' This ends the lockout set in DisconnectTimerPOR_Tick.
@@ -156,7 +156,7 @@ Partial Public Class frmConfiguration
     ''' <summary>
     ''' SplitParamTimerRunning is cleared only when this timer fires once.
     ''' </summary>
-    Private Sub SplitParamTimer_Tick(sender As Object, e As EventArgs)
+    Private Sub SplitParamTimer_Tick(sender As Object, e As EventArgs) Handles SplitParamTimer.Tick
         SplitParamTimer.Enabled = False
         SplitParamTimerRunning = False
     End Sub

@@ -33,6 +33,7 @@ Partial Class frmJALNODEXMain
         'MenuStrip1
         '
         Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ConfigurationToolStripMenuItem, Me.MODBUSToolStripMenuItem, Me.DebugModeToolStripMenuItem, Me.Water_LinesToolStripMenuItem, Me.WaterLinesGraphToolStripMenuItem, Me.WattnodePowerMeterToolStripMenuItem, Me.LeakDetectorGraphToolStripMenuItem, Me.InputPowerGraphToolStripMenuItem})
+        Me.MenuStrip1.LayoutStyle = System.Windows.Forms.ToolStripLayoutStyle.Flow
         Me.MenuStrip1.Name = "MenuStrip1"
         '
         'ConfigurationToolStripMenuItem

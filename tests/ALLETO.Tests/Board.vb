@@ -47,10 +47,69 @@ Module Board
         Return lines.Last(Function(line) line.StartsWith("WP " & index & " ")).Split(" "c)(2)
     End Function
 
+    ReadOnly StandIn As New List(Of Process)
+
+    ''' <summary>
+    ''' Starts the stand-in board with the given arguments on one end of a pty pair and connects the
+    ''' main window to the other end, as its user would. The link timer is left to the test.
+    ''' </summary>
+    Sub ConnectToStandIn(ParamArray settings() As String)
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        IO.Directory.CreateDirectory(folder)
+        StandIn.Add(Process.Start("socat", "pty,raw,echo=0,link=" & folder & "/board pty,raw,echo=0,link=" & folder & "/pc"))
+        Do Until IO.File.Exists(folder & "/pc")
+            Threading.Thread.Sleep(20)
+        Loop
+        StandIn.Add(Process.Start(New ProcessStartInfo("mono", IO.Path.Combine(IO.Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location), "../../../../../stubs/board/bin/Debug/net48/Board.exe ") & folder & "/board " & String.Join(" ", settings)) With {.UseShellExecute = False, .RedirectStandardOutput = True}))
+        Do Until StandIn.Last().StandardOutput.ReadLine().StartsWith("board on")
+        Loop
+        MainWindow().PortBox.Text = folder & "/pc"
+        MainWindow().ConnectButton.PerformClick()
+        MainWindow().LinkTimer.Enabled = False
+    End Sub
+
+    ''' <summary>
+    ''' Runs the link as its timer would until the board's answer to what is queued has come in.
+    ''' </summary>
+    Sub RunLink()
+        Dim quiet As Integer = 0
+        Do While quiet < 25
+            SerialService()
+            Threading.Thread.Sleep(20)
+            quiet = If(CommandQueue.Count = 0, quiet + 1, 0)
+        Loop
+    End Sub
+
+    ' The captions of the message boxes answered.
+    Public ReadOnly Messages As New List(Of String)
+
+    ''' <summary>
+    ''' Answers the coming message boxes, in order, with the buttons named, as their reader would.
+    ''' </summary>
+    Sub AnswerMessages(ParamArray buttons() As String)
+        Dim reader As New Timer With {.Interval = 50, .Enabled = True}
+        AddHandler reader.Tick,
+            Sub()
+                Dim box As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal)
+                If box Is Nothing Then Exit Sub
+                ' Under Mono a timer ticks in one modal loop only: the next answer gets a timer of its own.
+                reader.Dispose()
+                Messages.Add(box.Text)
+                box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = buttons(0)).PerformClick()
+                If buttons.Length > 1 Then AnswerMessages(buttons.Skip(1).ToArray())
+            End Sub
+    End Sub
+
     ''' <summary>
     ''' Closes every page, then starts again with nothing queued and no parameters held.
     ''' </summary>
     Sub Restart()
+        If SerialPort1.IsOpen Then MainWindow().ConnectButton.PerformClick()
+        For Each running As Process In StandIn
+            If Not running.HasExited Then running.Kill()
+        Next
+        StandIn.Clear()
+        Messages.Clear()
         For Each page As Form In MainWindow().MdiChildren
             page.Close()
         Next
@@ -58,6 +117,7 @@ Module Board
         Array.Clear(eepromparameters, 0, eepromparameters.Length)
         sizeofparameters = 0
         SkipSave = False
+        DebugManualTemps = False
         ModbusRegistersReady = False
     End Sub
 

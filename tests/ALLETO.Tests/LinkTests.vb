@@ -57,4 +57,31 @@ Public Class LinkTests
         Assert.Equal({"OS 8 1", "RP", "OP 0 0"}, Sent())
     End Sub
 
+    <Fact>
+    Public Sub TheLinkTalksToTheBoardOverTheSerialLine()
+        ConnectToStandIn("0=17", "1=8")
+        ChangeParameterValue(5, -2)
+        SendReadParameters()
+        PushComd("WM", "WM 6 5 9 1234")
+        PushComd("WM", "WM 3 5 9 2")
+        PushComd("RM", "RM 2")
+        RunLink()
+        Assert.Equal(256, sizeofparameters)
+        Assert.Equal({17US, 8US, 65534US}, {eepromparameters(0), eepromparameters(1), eepromparameters(5)})
+        Assert.Equal({1234US, 0US}, ModbusData.Take(ModbusQty))
+        MainWindow().ConnectButton.PerformClick()
+        Assert.False(SerialPort1.IsOpen)
+        Assert.Equal(0, sizeofparameters)
+        Assert.Equal("Connect", MainWindow().ConnectButton.Text)
+    End Sub
+
+    <Fact>
+    Public Sub AnUnknownPortGivesAMessage()
+        AnswerMessages("OK")
+        MainWindow().PortBox.Text = "/nonexistent/port"
+        MainWindow().ConnectButton.PerformClick()
+        Assert.Equal({"Connect"}, Messages)
+        Assert.False(SerialPort1.IsOpen)
+    End Sub
+
 End Class
