@@ -5,7 +5,7 @@
 ''' </summary>
 Public Module Module2
 
-    Public SerialPort1 As New IO.Ports.SerialPort With {.BaudRate = 19200, .NewLine = vbCr}
+    Public SerialPort1 As New IO.Ports.SerialPort With {.BaudRate = 19200}
     Public CommandQueue As New Queue(Of String)
     ' The last whole line the board sent.
     Public LastLine As String = ""
