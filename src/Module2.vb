@@ -34,7 +34,11 @@ Public Module Module2
     ''' Sends the next queued command, then parses every whole line that has arrived.
     ''' </summary>
     Public Sub SerialService()
-        If Not SerialPort1.IsOpen Then Exit Sub
+        ' A line cut short by a disconnect is dropped, so it cannot run into the next connection's.
+        If Not SerialPort1.IsOpen Then
+            RxBuffer = ""
+            Exit Sub
+        End If
         If CommandQueue.Count > 0 Then SerialPort1.Write(CommandQueue.Dequeue() & vbCr)
         If SerialPort1.BytesToRead > 0 Then RxBuffer &= SerialPort1.ReadExisting()
         Dim EndOfLine As Integer = RxBuffer.IndexOf(vbCr)
