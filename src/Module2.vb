@@ -9,7 +9,8 @@ Public Module Module2
     Public CommandQueue As New Queue(Of String)
     ' The last whole line the board sent.
     Public LastLine As String = ""
-    Dim RxBuffer As String = ""
+    ' What has arrived after the last whole line.
+    Public RxBuffer As String = ""
 
     ''' <summary>
     ''' Queues a command; name is its command word.
@@ -34,11 +35,7 @@ Public Module Module2
     ''' Sends the next queued command, then parses every whole line that has arrived.
     ''' </summary>
     Public Sub SerialService()
-        ' A line cut short by a disconnect is dropped, so it cannot run into the next connection's.
-        If Not SerialPort1.IsOpen Then
-            RxBuffer = ""
-            Exit Sub
-        End If
+        If Not SerialPort1.IsOpen Then Exit Sub
         If CommandQueue.Count > 0 Then SerialPort1.Write(CommandQueue.Dequeue() & vbCr)
         If SerialPort1.BytesToRead > 0 Then RxBuffer &= SerialPort1.ReadExisting()
         Dim EndOfLine As Integer = RxBuffer.IndexOf(vbCr)

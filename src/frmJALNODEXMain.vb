@@ -28,6 +28,8 @@ Public Class frmJALNODEXMain
             LinkTimer.Enabled = False
             SerialPort1.Close()
             CommandQueue.Clear()
+            ' A line cut short by the disconnect must not run into the next connection's first.
+            RxBuffer = ""
             sizeofparameters = 0
             ConnectButton.Text = "Connect"
         Else
