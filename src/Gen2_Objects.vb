@@ -75,9 +75,12 @@ Public Module Gen2_Objects
     ''' <summary>
     ''' Keeps the 16-bit word locally and queues its write to the board.
     ''' </summary>
-    Public Sub ChangeParameterValue(ByVal index As Integer, ByVal value As Integer)
-        eepromparameters(index) = CUShort(value And &HFFFF)
-        PushComd("WP", "WP " & index & " " & value)
+    Public Sub ChangeParameterValue(ByVal index As Integer, ByVal value As String)
+        ' Callers hand in list items and box text too: " ", "10%" and an emptied box read as Val
+        ' reads them.
+        Dim number As Integer = Val(value)
+        eepromparameters(index) = CUShort(number And &HFFFF)
+        PushComd("WP", "WP " & index & " " & number)
     End Sub
 
     Public Function SetBitParameter(ByVal index As Integer, ByVal bit As Integer) As UInt16

@@ -9,7 +9,10 @@ Partial Public Class frmConfiguration
     ''' raises none of the handlers that write the board.
     ''' </summary>
     Public Sub UpdateForm()
-        If OldParameterChanged = ParameterChanged Then Exit Sub
+        If OldParameterChanged = ParameterChanged Then
+            SkipSerOnLoad = False
+            Exit Sub
+        End If
         OldParameterChanged = ParameterChanged
 
         frmJALNODEXMain.ParametersLED.Image = GrnOn16.Image
@@ -81,8 +84,11 @@ Partial Public Class frmConfiguration
         InstanceNo.Text = eepromparameters(130) * 65536 + eepromparameters(129)
 
         ' P82 is "1", the month and the two-digit year, as Ser_YY_Validating builds it.
+        ' Load's own call skips them; a count ParameterChanged never reaches makes the link
+        ' timer's next call fill them.
         If SkipSerOnLoad Then
             SkipSerOnLoad = False
+            OldParameterChanged = UShort.MaxValue
         Else
             Dim Passcode As String = eepromparameters(82)
             Ser_Num.Text = eepromparameters(83)

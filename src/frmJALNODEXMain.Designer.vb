@@ -19,7 +19,7 @@ Partial Class frmJALNODEXMain
         Me.InputPowerGraphToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ConnectionPanel = New System.Windows.Forms.Panel()
         Me.PortBox = New System.Windows.Forms.ComboBox()
-        Me.ConnectButton = New System.Windows.Forms.Button()
+        Me.ConnectButton = New LinkButton()
         Me.ParametersLED = New System.Windows.Forms.PictureBox()
         Me.ManualOverrideButton = New System.Windows.Forms.CheckBox()
         Me.TimerStateLabel = New System.Windows.Forms.Label()
@@ -170,7 +170,7 @@ Partial Class frmJALNODEXMain
     Friend WithEvents InputPowerGraphToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ConnectionPanel As System.Windows.Forms.Panel
     Friend WithEvents PortBox As System.Windows.Forms.ComboBox
-    Friend WithEvents ConnectButton As System.Windows.Forms.Button
+    Friend WithEvents ConnectButton As LinkButton
     Friend WithEvents ParametersLED As System.Windows.Forms.PictureBox
     Friend WithEvents ManualOverrideButton As System.Windows.Forms.CheckBox
     Friend WithEvents TimerStateLabel As System.Windows.Forms.Label

@@ -42,6 +42,8 @@ Public Class frmJALNODEXMain
             End Try
             HoldPoll = False
             LinkTimer.Enabled = True
+            ' The pages' Load expects the board's parameters held.
+            SendReadParameters()
             ConnectButton.Text = "Disconnect"
         End If
     End Sub
@@ -77,5 +79,18 @@ Public Class frmJALNODEXMain
             If TypeOf page Is frmConfiguration Then CType(page, frmConfiguration).UpdateForm()
         Next
     End Sub
+
+    ''' <summary>
+    ''' Under Mono a message box's modal loop disables every other form, and Button.PerformClick
+    ''' does nothing on a disabled form. The power-on reset disconnects through PerformClick while
+    ''' its notice is open, so this button's PerformClick raises Click all the same.
+    ''' </summary>
+    Public Class LinkButton
+        Inherits Button
+
+        Public Shadows Sub PerformClick()
+            OnClick(EventArgs.Empty)
+        End Sub
+    End Class
 
 End Class

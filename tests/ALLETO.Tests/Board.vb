@@ -87,6 +87,13 @@ Module Board
     ''' Answers the coming message boxes, in order, with the buttons named, as their reader would.
     ''' </summary>
     Sub AnswerMessages(ParamArray buttons() As String)
+        AnswerMessages(Nothing, buttons)
+    End Sub
+
+    ''' <summary>
+    ''' As AnswerMessages, doing first what the user does while the last box is open.
+    ''' </summary>
+    Sub AnswerMessages(whileLastOpen As Action, ParamArray buttons() As String)
         Dim reader As New Timer With {.Interval = 50, .Enabled = True}
         AddHandler reader.Tick,
             Sub()
@@ -95,8 +102,9 @@ Module Board
                 ' Under Mono a timer ticks in one modal loop only: the next answer gets a timer of its own.
                 reader.Dispose()
                 Messages.Add(box.Text)
+                If buttons.Length = 1 And whileLastOpen IsNot Nothing Then whileLastOpen()
                 box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = buttons(0)).PerformClick()
-                If buttons.Length > 1 Then AnswerMessages(buttons.Skip(1).ToArray())
+                If buttons.Length > 1 Then AnswerMessages(whileLastOpen, buttons.Skip(1).ToArray())
             End Sub
     End Sub
 
@@ -116,6 +124,7 @@ Module Board
         CommandQueue.Clear()
         Array.Clear(eepromparameters, 0, eepromparameters.Length)
         sizeofparameters = 0
+        ParameterChanged = 0
         SkipSave = False
         DebugManualTemps = False
         ModbusRegistersReady = False

@@ -16,9 +16,13 @@ Public Class ConfigurationPageTests
         Assert.Equal({"RP"}, Sent())
         page.Close()
         Sent()
-        AnswerRP()
+        AnswerRP(83, 12345, 82, 11224)
         page = Open(Of frmConfiguration)(Main.ConfigurationToolStripMenuItem)
         Assert.Empty(Sent())
+        ' Opening skips the serial number boxes; the link timer's next tick fills them.
+        Assert.Equal("", page.Ser_Num.Text)
+        Raise(Main.LinkTimer, "Tick")
+        Assert.Equal({"12345", "12", "24"}, {page.Ser_Num.Text, page.Ser_MM.Text, page.Ser_YY.Text})
         Raise(page.ParametersLED, "DoubleClick")
         Assert.Equal({"RP"}, Sent())
     End Sub
@@ -41,8 +45,6 @@ Public Class ConfigurationPageTests
         Assert.Same(page.GrnOff16.Image, page.LedPM2_Enabled.Image)
         Assert.Same(page.GrnOn16.Image, page.LedODflowmeter_Enabled.Image)
         Assert.Same(page.GrnOn16.Image, Main.ParametersLED.Image)
-        ' Opening skips the serial number boxes once; the next answer fills them.
-        Answer(board)
         Assert.Equal({"40000", "12", "24"}, {page.Ser_Num.Text, page.Ser_MM.Text, page.Ser_YY.Text})
         Assert.Empty(Sent())
     End Sub

@@ -63,21 +63,28 @@ Public Class ConfigurationSequenceTests
     Public Sub PowerOnResetDisconnectsAndHoldsConnectUntilItsTimerEnds()
         ConnectToStandIn()
         Dim page As frmConfiguration = ConfigurationPage()
-        AnswerMessages("Yes", "OK")
+        Dim commands As New List(Of String)
+        Dim openUnderNotice As Boolean = True
+        ' The reset's timers tick while its "in progress" notice is still open.
+        AnswerMessages(Sub()
+                           commands.AddRange(Sent())
+                           Raise(page.SendPORTimer, "Tick")
+                           commands.AddRange(Sent())
+                           Raise(page.PORDisconnectTimer, "Tick")
+                           openUnderNotice = SerialPort1.IsOpen
+                       End Sub, "Yes", "OK")
         Raise(page.PORButton, "Click")
         Assert.True(HoldPoll)
-        Assert.Equal(OverrideCommands, Sent())
-        Assert.False(MainWindow().ConnectButton.Enabled)
-        Raise(page.SendPORTimer, "Tick")
-        Assert.Equal({"P"}, Sent())
-        Raise(page.PORDisconnectTimer, "Tick")
-        Assert.False(SerialPort1.IsOpen)
+        Assert.Equal(OverrideCommands.Append("P"), commands)
+        Assert.False(openUnderNotice)
         Assert.False(MainWindow().ConnectButton.Enabled)
         Assert.True(page.PORTimer.Enabled)
         AnswerMessages("OK")
         Raise(page.PORTimer, "Tick")
         Assert.True(MainWindow().ConnectButton.Enabled)
         Assert.Equal("Power On Reset", Messages.Last())
+        MainWindow().ConnectButton.PerformClick()
+        Assert.True(SerialPort1.IsOpen)
     End Sub
 
     <Fact>

@@ -97,7 +97,9 @@ Public Class ConfigurationSettingsTests
         Raise(page.OutdoorFluidTypeDropBox, "SelectionChangeCommitted")
         page.IndoorFluidTypeDropBox.SelectedIndex = 1
         Raise(page.IndoorFluidTypeDropBox, "SelectionChangeCommitted")
-        Assert.Equal({"WP 32 2", "RP", "WP 30 1", "RP"}, Sent())
+        Assert.True(page.IndoorFluidMixDropBox.Enabled)
+        Raise(page.IndoorFluidMixDropBox, "SelectionChangeCommitted")
+        Assert.Equal({"WP 32 2", "RP", "WP 30 1", "RP", "WP 31 0", "RP"}, Sent())
     End Sub
 
     <Fact>
@@ -106,6 +108,7 @@ Public Class ConfigurationSettingsTests
         page.HeatCoolDelay.Value = 7
         Raise(page.HeatCoolDelay, "MouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
         Raise(page.CMMaxCount, "MouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+        page.CMMaxCount.Controls.OfType(Of TextBox)().Single().Text = ""
         Assert.Empty(Sent())
         Assert.True(page.DelayChangeReadParametersTimer.Enabled)
         Raise(page.DelayChangeReadParametersTimer, "Tick")
@@ -114,6 +117,7 @@ Public Class ConfigurationSettingsTests
         Assert.Equal(31, lines.Length)
         Assert.Equal(7, LastWrite(lines, 52))
         Assert.Equal(9, LastWrite(lines, 34))
+        Assert.Equal(0, LastWrite(lines, 47))
         Assert.False(page.DelayChangeReadParametersTimer.Enabled)
         Raise(page.DelaySendReadParametersTimer, "Tick")
         Assert.Equal({"RP"}, Sent())

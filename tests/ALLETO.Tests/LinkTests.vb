@@ -27,8 +27,12 @@ Public Class LinkTests
     Public Sub ParameterWritesKeepTheWordAndSendTheValue()
         ChangeParameterValue(26, -7)
         ChangeParameterValue(1, "8")
+        ' Text is read as Val reads it: a blank or emptied box is 0, "10%" is 10.
+        ChangeParameterValue(33, "10%")
+        ChangeParameterValue(34, "")
         Assert.Equal(65529US, eepromparameters(26))
-        Assert.Equal({"WP 26 -7", "WP 1 8"}, Sent())
+        Assert.Equal(10US, eepromparameters(33))
+        Assert.Equal({"WP 26 -7", "WP 1 8", "WP 33 10", "WP 34 0"}, Sent())
     End Sub
 
     <Fact>
@@ -60,6 +64,9 @@ Public Class LinkTests
     <Fact>
     Public Sub TheLinkTalksToTheBoardOverTheSerialLine()
         ConnectToStandIn("0=17", "1=8")
+        ' Connect itself reads the board's parameters.
+        RunLink()
+        Assert.Equal({17US, 8US}, {eepromparameters(0), eepromparameters(1)})
         ChangeParameterValue(5, -2)
         SendReadParameters()
         PushComd("WM", "WM 6 5 9 1234")
@@ -67,7 +74,7 @@ Public Class LinkTests
         PushComd("RM", "RM 2")
         RunLink()
         Assert.Equal(256, sizeofparameters)
-        Assert.Equal({17US, 8US, 65534US}, {eepromparameters(0), eepromparameters(1), eepromparameters(5)})
+        Assert.Equal(65534US, eepromparameters(5))
         Assert.Equal({1234US, 0US}, ModbusData.Take(ModbusQty))
         MainWindow().ConnectButton.PerformClick()
         Assert.False(SerialPort1.IsOpen)
