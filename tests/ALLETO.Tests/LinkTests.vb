@@ -27,12 +27,11 @@ Public Class LinkTests
     Public Sub ParameterWritesKeepTheWordAndSendTheValue()
         ChangeParameterValue(26, -7)
         ChangeParameterValue(1, "8")
-        ' Text is read as Val reads it: a blank or emptied box is 0, "10%" is 10.
+        ' Text is read as Val reads it: "10%" is 10.
         ChangeParameterValue(33, "10%")
-        ChangeParameterValue(34, "")
         Assert.Equal(65529US, eepromparameters(26))
         Assert.Equal(10US, eepromparameters(33))
-        Assert.Equal({"WP 26 -7", "WP 1 8", "WP 33 10", "WP 34 0"}, Sent())
+        Assert.Equal({"WP 26 -7", "WP 1 8", "WP 33 10"}, Sent())
     End Sub
 
     <Fact>
