@@ -125,6 +125,7 @@ Module Board
         Array.Clear(eepromparameters, 0, eepromparameters.Length)
         sizeofparameters = 0
         ParameterChanged = 0
+        GetType(frmJALNODEXMain).GetField("PollCount", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(MainWindow(), 0)
         SkipSave = False
         DebugManualTemps = False
         ModbusRegistersReady = False
