@@ -114,17 +114,17 @@ Public Class frmModbusGeneric
             myRegisterValue = BaseReadRegister.Text
         Else
             ' With offset YES the register is sent one lower, so 1209 goes out as 1208.
-            myRegisterValue = CType(BaseReadRegister.Text, Double) - 1
+            myRegisterValue = Val(BaseReadRegister.Text) - 1
         End If
 
         If ReadRegisterQuantity.Text = "ALL" Then
             ' ALL becomes 0, which skips the read command below but still arms the timer, so the
             ' tick sends "RM 0".
             MBqty = 0
-        ElseIf CType(ReadRegisterQuantity.Text, Double) > 20 Then
+        ElseIf Val(ReadRegisterQuantity.Text) > 20 Then
             MBqty = 20
         Else
-            MBqty = ReadRegisterQuantity.Text
+            MBqty = Val(ReadRegisterQuantity.Text)
         End If
 
         If CType(MBqty, Double) = 0 Then
@@ -183,7 +183,7 @@ jump1:
         If RegisterOffset.SelectedIndex = 0 Then
             myRegisterValue = WriteRegister.Text
         Else
-            myRegisterValue = CType(WriteRegister.Text, Double) - 1
+            myRegisterValue = Val(WriteRegister.Text) - 1
         End If
 
 
@@ -206,7 +206,7 @@ jump1:
                 DoubleDataList.Items.Add("No Data")
             Else
                 If ModbusQty > 1 Then
-                    For MBNum = 0 To ModbusQty - 1 Step 2  'only do even numbers
+                    For MBNum = 0 To ModbusQty - 2 Step 2  'only do even numbers
                         Dim msdata As UInt32 = ModbusData(MBNum)      'most significant 2 bytes
                         Dim lsdata As UInt32 = ModbusData(MBNum + 1)   'least significant 2 bytes
                         ' Each even register is the high word and the next the low word, so 1 and

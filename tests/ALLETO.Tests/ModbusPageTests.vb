@@ -76,6 +76,13 @@ Public Class ModbusPageTests
         Page.ReadButton.PerformClick()
         Raise(Page.UpdateValuesTimer, "Tick")
         Assert.Equal({"WM 4 7 100 20", "RM 0"}, Sent())
+        ' Emptied boxes read as 0, as ALL does.
+        Page.RegisterOffset.SelectedIndex = 1
+        Page.BaseReadRegister.Text = ""
+        Page.ReadRegisterQuantity.Text = ""
+        Page.ReadButton.PerformClick()
+        Raise(Page.UpdateValuesTimer, "Tick")
+        Assert.Equal({"RM 0"}, Sent())
         ParseLine("RM 0")
         Raise(Main.LinkTimer, "Tick")
         Assert.Equal("No Data", Page.DoubleDataList.Items(0))
@@ -89,6 +96,9 @@ Public Class ModbusPageTests
         Page.WriteValue.Text = "1234"
         Page.WriteButton.PerformClick()
         Assert.Equal({"WM 6 5 9 1234"}, Sent())
+        Page.WriteRegister.Text = ""
+        Page.WriteButton.PerformClick()
+        Assert.Single(Sent())
     End Sub
 
     <Fact>
