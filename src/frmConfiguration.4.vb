@@ -17,10 +17,10 @@ Partial Public Class frmConfiguration
         ChangeParameterValue(43, 10)
         ChangeParameterValue(49, 10)
 
-        ' The alarm window is closed first, then both stage reset buttons are clicked from code.
-        frmAlarms.Close()
+        ' Both stage reset buttons are clicked from code, then the alarm window is closed.
         frmAlarms.ResetStage1Button.PerformClick()
         frmAlarms.ResetStage2Button.PerformClick()
+        frmAlarms.Close()
 
         ' These windows are closed before the new preset is sent and are not reopened here.
         frmSeries_Residential.Close()
@@ -96,7 +96,7 @@ Partial Public Class frmConfiguration
                 ClearBitParameter(6, 8)
                 ClearBitParameter(6, 1)
                 SetBitParameter(6, 12)
-                ChangeParameterValue(6, CShort(eepromparameters(6)))                       'Update eeprom parameter manually as saves disabled when doing batch changes
+                ChangeParameterValue(6, eepromparameters(6))                       'Update eeprom parameter manually as saves disabled when doing batch changes
                 ClearBitParameter(8, 0)
                 ClearBitParameter(8, 1)
                 ClearBitParameter(8, 2)
@@ -105,16 +105,14 @@ Partial Public Class frmConfiguration
                 ClearBitParameter(8, 5)
                 ClearBitParameter(8, 6)
                 ClearBitParameter(8, 7)
-                ' CShort throws OverflowException if the stored word lies outside -32768 to 32767.
-                ' The same holds for every word written back this way.
-                ChangeParameterValue(8, CShort(eepromparameters(8)))
+                ChangeParameterValue(8, eepromparameters(8))
                 ClearBitParameter(9, 1)
                 SetBitParameter(9, 2)
                 ClearBitParameter(9, 6)
                 ClearBitParameter(9, 7)
                 ClearBitParameter(9, 4)
                 ClearBitParameter(9, 5)
-                ChangeParameterValue(9, CShort(eepromparameters(9)))
+                ChangeParameterValue(9, eepromparameters(9))
 
                 ChangeParameterValue(32, 5)
                 ChangeParameterValue(30, 6)
@@ -185,7 +183,7 @@ Partial Public Class frmConfiguration
                 ClearBitParameter(6, 8)
                 ClearBitParameter(6, 1)
                 SetBitParameter(6, 12)
-                ChangeParameterValue(6, CShort(eepromparameters(6)))                       'Update eeprom parameter manually as saves disabled when doing batch changes
+                ChangeParameterValue(6, eepromparameters(6))                       'Update eeprom parameter manually as saves disabled when doing batch changes
                 ' Word 7 is not written back inside this case; this bit goes out with word 7 after
                 ' the Select Case.
                 SetBitParameter(7, 3)
@@ -197,14 +195,14 @@ Partial Public Class frmConfiguration
                 ClearBitParameter(8, 5)
                 ClearBitParameter(8, 6)
                 ClearBitParameter(8, 7)
-                ChangeParameterValue(8, CShort(eepromparameters(8)))
+                ChangeParameterValue(8, eepromparameters(8))
                 ClearBitParameter(9, 1)
                 SetBitParameter(9, 2)
                 ClearBitParameter(9, 6)
                 ClearBitParameter(9, 7)
                 SetBitParameter(9, 4)
                 SetBitParameter(9, 5)
-                ChangeParameterValue(9, CShort(eepromparameters(9)))
+                ChangeParameterValue(9, eepromparameters(9))
 
                 ChangeParameterValue(32, 5)
                 ChangeParameterValue(30, 6)
@@ -268,7 +266,7 @@ Partial Public Class frmConfiguration
                 ClearBitParameter(6, 6)
                 ClearBitParameter(6, 1)
                 SetBitParameter(6, 12)
-                ChangeParameterValue(6, CShort(eepromparameters(6)))                       'Update eeprom parameter manually as saves disabled when doing batch changes
+                ChangeParameterValue(6, eepromparameters(6))                       'Update eeprom parameter manually as saves disabled when doing batch changes
                 ClearBitParameter(8, 0)
                 ClearBitParameter(8, 1)
                 ClearBitParameter(8, 2)
@@ -277,14 +275,14 @@ Partial Public Class frmConfiguration
                 ClearBitParameter(8, 5)
                 ClearBitParameter(8, 6)
                 ClearBitParameter(8, 7)
-                ChangeParameterValue(8, CShort(eepromparameters(8)))
+                ChangeParameterValue(8, eepromparameters(8))
                 ClearBitParameter(9, 1)
                 SetBitParameter(9, 2)
                 ClearBitParameter(9, 6)
                 ClearBitParameter(9, 7)
                 SetBitParameter(9, 4)
                 SetBitParameter(9, 5)
-                ChangeParameterValue(9, CShort(eepromparameters(9)))
+                ChangeParameterValue(9, eepromparameters(9))
 
                 ChangeParameterValue(32, 5)
                 ChangeParameterValue(30, 0)
@@ -359,7 +357,7 @@ Partial Public Class frmConfiguration
                 ClearBitParameter(8, 5)
                 ClearBitParameter(8, 6)
                 ClearBitParameter(8, 7)
-                ChangeParameterValue(8, CShort(eepromparameters(8)))
+                ChangeParameterValue(8, eepromparameters(8))
 
                 SetBitParameter(9, 1)
                 SetBitParameter(9, 2)
@@ -367,7 +365,7 @@ Partial Public Class frmConfiguration
                 ClearBitParameter(9, 7)
                 SetBitParameter(9, 4)
                 SetBitParameter(9, 5)
-                ChangeParameterValue(9, CShort(eepromparameters(9)))
+                ChangeParameterValue(9, eepromparameters(9))
 
                 ChangeParameterValue(32, 5)
                 ChangeParameterValue(30, 0)
@@ -438,7 +436,7 @@ Partial Public Class frmConfiguration
                 ClearBitParameter(8, 5)
                 SetBitParameter(8, 6)
                 SetBitParameter(8, 7)
-                ChangeParameterValue(8, CShort(eepromparameters(8)))
+                ChangeParameterValue(8, eepromparameters(8))
 
                 SetBitParameter(9, 1)
                 SetBitParameter(9, 2)
@@ -446,7 +444,7 @@ Partial Public Class frmConfiguration
                 ClearBitParameter(9, 7)
                 SetBitParameter(9, 4)
                 SetBitParameter(9, 5)
-                ChangeParameterValue(9, CShort(eepromparameters(9)))
+                ChangeParameterValue(9, eepromparameters(9))
 
                 ChangeParameterValue(32, 5)
                 ChangeParameterValue(30, 0)
@@ -513,7 +511,7 @@ Partial Public Class frmConfiguration
                 ClearBitParameter(6, 8)
                 ClearBitParameter(6, 6)
                 ClearBitParameter(6, 1)
-                ChangeParameterValue(6, CShort(eepromparameters(6)))
+                ChangeParameterValue(6, eepromparameters(6))
 
                 'NON-VOLATILE PARAMETERS
                 ChangeParameterValue(1, 8)
@@ -537,7 +535,7 @@ Partial Public Class frmConfiguration
                 ClearBitParameter(8, 5)
                 ClearBitParameter(8, 6)
                 ClearBitParameter(8, 7)
-                ChangeParameterValue(8, CShort(eepromparameters(8)))
+                ChangeParameterValue(8, eepromparameters(8))
 
                 ClearBitParameter(9, 1)
                 ClearBitParameter(9, 2)
@@ -545,7 +543,7 @@ Partial Public Class frmConfiguration
                 SetBitParameter(9, 7)
                 SetBitParameter(9, 4)
                 SetBitParameter(9, 5)
-                ChangeParameterValue(9, CShort(eepromparameters(9)))
+                ChangeParameterValue(9, eepromparameters(9))
 
                 ChangeParameterValue(32, 0)
                 ChangeParameterValue(30, 0)
@@ -613,7 +611,7 @@ Partial Public Class frmConfiguration
                 ClearBitParameter(6, 1)
                 ClearBitParameter(6, 12)
                 ClearBitParameter(6, 10)
-                ChangeParameterValue(6, CShort(eepromparameters(6)))
+                ChangeParameterValue(6, eepromparameters(6))
 
                 ClearBitParameter(8, 0)
                 ClearBitParameter(8, 1)
@@ -623,7 +621,7 @@ Partial Public Class frmConfiguration
                 ClearBitParameter(8, 5)
                 ClearBitParameter(8, 6)
                 ClearBitParameter(8, 7)
-                ChangeParameterValue(8, CShort(eepromparameters(8)))
+                ChangeParameterValue(8, eepromparameters(8))
 
                 ClearBitParameter(9, 1)
                 ClearBitParameter(9, 2)
@@ -631,7 +629,7 @@ Partial Public Class frmConfiguration
                 ClearBitParameter(9, 7)
                 ClearBitParameter(9, 4)
                 SetBitParameter(9, 5)
-                ChangeParameterValue(9, CShort(eepromparameters(9)))
+                ChangeParameterValue(9, eepromparameters(9))
 
                 ChangeParameterValue(32, 5)
                 ChangeParameterValue(30, 0)
@@ -704,7 +702,7 @@ Partial Public Class frmConfiguration
                 ClearBitParameter(6, 8)
                 ClearBitParameter(6, 1)
                 SetBitParameter(6, 12)
-                ChangeParameterValue(6, CShort(eepromparameters(6)))
+                ChangeParameterValue(6, eepromparameters(6))
 
                 ClearBitParameter(8, 0)
                 ClearBitParameter(8, 1)
@@ -714,7 +712,7 @@ Partial Public Class frmConfiguration
                 ClearBitParameter(8, 5)
                 ClearBitParameter(8, 6)
                 ClearBitParameter(8, 7)
-                ChangeParameterValue(8, CShort(eepromparameters(8)))
+                ChangeParameterValue(8, eepromparameters(8))
 
                 ClearBitParameter(9, 1)
                 ClearBitParameter(9, 2)
@@ -722,7 +720,7 @@ Partial Public Class frmConfiguration
                 SetBitParameter(9, 7)
                 ClearBitParameter(9, 4)
                 ClearBitParameter(9, 5)
-                ChangeParameterValue(9, CShort(eepromparameters(9)))
+                ChangeParameterValue(9, eepromparameters(9))
 
                 ChangeParameterValue(32, 0)
                 ChangeParameterValue(30, 6)
@@ -798,7 +796,7 @@ Partial Public Class frmConfiguration
                 ClearBitParameter(6, 8)
                 ClearBitParameter(6, 1)
                 SetBitParameter(6, 12)
-                ChangeParameterValue(6, CShort(eepromparameters(6)))                       'Update eeprom parameter manually as saves disabled when doing batch changes
+                ChangeParameterValue(6, eepromparameters(6))                       'Update eeprom parameter manually as saves disabled when doing batch changes
                 ' Word 7 is not written back here; this bit goes out with word 7 after the Select
                 ' Case.
                 SetBitParameter(7, 3)
@@ -815,14 +813,14 @@ Partial Public Class frmConfiguration
                 ClearBitParameter(8, 5)
                 ClearBitParameter(8, 6)
                 ClearBitParameter(8, 7)
-                ChangeParameterValue(8, CShort(eepromparameters(8)))
+                ChangeParameterValue(8, eepromparameters(8))
                 ClearBitParameter(9, 1)
                 ClearBitParameter(9, 2)
                 SetBitParameter(9, 6)
                 SetBitParameter(9, 7)
                 SetBitParameter(9, 4)
                 SetBitParameter(9, 5)
-                ChangeParameterValue(9, CShort(eepromparameters(9)))
+                ChangeParameterValue(9, eepromparameters(9))
 
                 ChangeParameterValue(32, 0)
                 ChangeParameterValue(30, 0)
@@ -894,7 +892,7 @@ Partial Public Class frmConfiguration
                 ClearBitParameter(6, 1)
                 ClearBitParameter(6, 8)
                 ClearBitParameter(6, 6)
-                ChangeParameterValue(6, CShort(eepromparameters(6)))
+                ChangeParameterValue(6, eepromparameters(6))
 
                 ClearBitParameter(8, 0)
                 ClearBitParameter(8, 4)
@@ -910,7 +908,7 @@ Partial Public Class frmConfiguration
                 ClearBitParameter(8, 1)
                 ClearBitParameter(8, 5)
                 ClearBitParameter(8, 7)
-                ChangeParameterValue(8, CShort(eepromparameters(8)))
+                ChangeParameterValue(8, eepromparameters(8))
 
                 SetBitParameter(9, 1)
                 ClearBitParameter(9, 2)
@@ -918,7 +916,7 @@ Partial Public Class frmConfiguration
                 SetBitParameter(9, 7)
                 SetBitParameter(9, 4)
                 SetBitParameter(9, 5)
-                ChangeParameterValue(9, CShort(eepromparameters(9)))
+                ChangeParameterValue(9, eepromparameters(9))
 
                 ChangeParameterValue(32, 0)
                 ChangeParameterValue(30, 0)
@@ -974,7 +972,7 @@ Partial Public Class frmConfiguration
                 ClearBitParameter(6, 6)
                 ClearBitParameter(6, 1)
                 ClearBitParameter(6, 12)
-                ChangeParameterValue(6, CShort(eepromparameters(6)))
+                ChangeParameterValue(6, eepromparameters(6))
 
                 ClearBitParameter(8, 0)
                 ClearBitParameter(8, 1)
@@ -989,7 +987,7 @@ Partial Public Class frmConfiguration
                 ClearBitParameter(8, 5)
                 ClearBitParameter(8, 6)
                 ClearBitParameter(8, 7)
-                ChangeParameterValue(8, CShort(eepromparameters(8)))
+                ChangeParameterValue(8, eepromparameters(8))
 
                 ClearBitParameter(9, 1)
                 ClearBitParameter(9, 2)
@@ -997,7 +995,7 @@ Partial Public Class frmConfiguration
                 SetBitParameter(9, 7)
                 SetBitParameter(9, 4)
                 SetBitParameter(9, 5)
-                ChangeParameterValue(9, CShort(eepromparameters(9)))
+                ChangeParameterValue(9, eepromparameters(9))
 
                 ChangeParameterValue(32, 0)
                 ChangeParameterValue(30, 0)
@@ -1070,7 +1068,7 @@ Partial Public Class frmConfiguration
                 ClearBitParameter(6, 1)
                 ClearBitParameter(6, 8)
                 ClearBitParameter(6, 6)
-                ChangeParameterValue(6, CShort(eepromparameters(6)))
+                ChangeParameterValue(6, eepromparameters(6))
 
                 ChangeParameterValue(2, 0)
                 ChangeParameterValue(3, 0)
@@ -1091,7 +1089,7 @@ Partial Public Class frmConfiguration
                     SetBitParameter(8, 7)
 
                 End If
-                ChangeParameterValue(8, CShort(eepromparameters(8)))
+                ChangeParameterValue(8, eepromparameters(8))
 
                 ' Bit 1 of word 9 is the only word 9 bit that differs between 17 and 18.
                 If ModelSeriesDropBox.SelectedIndex = 17 Then
@@ -1105,7 +1103,7 @@ Partial Public Class frmConfiguration
                 SetBitParameter(9, 7)
                 SetBitParameter(9, 4)
                 SetBitParameter(9, 5)
-                ChangeParameterValue(9, CShort(eepromparameters(9)))
+                ChangeParameterValue(9, eepromparameters(9))
 
                 ChangeParameterValue(32, 0)
                 ChangeParameterValue(30, 0)
@@ -1164,7 +1162,7 @@ Partial Public Class frmConfiguration
                 ClearBitParameter(6, 8)
                 ClearBitParameter(6, 1)
                 SetBitParameter(6, 12)
-                ChangeParameterValue(6, CShort(eepromparameters(6)))
+                ChangeParameterValue(6, eepromparameters(6))
 
                 ClearBitParameter(8, 0)
                 ClearBitParameter(8, 1)
@@ -1174,7 +1172,7 @@ Partial Public Class frmConfiguration
                 ClearBitParameter(8, 5)
                 ClearBitParameter(8, 6)
                 ClearBitParameter(8, 7)
-                ChangeParameterValue(8, CShort(eepromparameters(8)))
+                ChangeParameterValue(8, eepromparameters(8))
 
                 ClearBitParameter(9, 1)
                 SetBitParameter(9, 2)
@@ -1182,7 +1180,7 @@ Partial Public Class frmConfiguration
                 ClearBitParameter(9, 7)
                 ClearBitParameter(9, 4)
                 ClearBitParameter(9, 5)
-                ChangeParameterValue(9, CShort(eepromparameters(9)))
+                ChangeParameterValue(9, eepromparameters(9))
 
                 ChangeParameterValue(32, 5)
                 ChangeParameterValue(30, 6)
@@ -1258,7 +1256,7 @@ Partial Public Class frmConfiguration
             ChangeParameterValue(15, 10)
             ChangeParameterValue(16, 130)
 
-        ElseIf ModelSeriesDropBox.SelectedItem = "PC" Or ModelSeriesDropBox.SelectedItem = "WP (Pool)" Or ModelSeriesDropBox.SelectedItem = "APC - Future USe" Then
+        ElseIf ModelSeriesDropBox.SelectedItem = "PC" Or ModelSeriesDropBox.SelectedItem = "WP (Pool)" Or ModelSeriesDropBox.SelectedItem = "APC - Future Use" Then
 
             ChangeParameterValue(12, 80)
             ChangeParameterValue(13, 2)
@@ -1323,15 +1321,15 @@ Partial Public Class frmConfiguration
         SetBitParameter(7, 13)
         ClearBitParameter(7, 11)
         ' This also sends bit 3 of word 7, set earlier for indexes 1 and 12, and bit 6 set above.
-        ChangeParameterValue(7, CShort(eepromparameters(7)))
+        ChangeParameterValue(7, eepromparameters(7))
 
         ' Word 6 is written again for every model. This sends the bits that cases 3 and 4 change
         ' without writing word 6 back, and the bit cleared here.
         ClearBitParameter(6, 13)
-        ChangeParameterValue(6, CShort(eepromparameters(6)))
+        ChangeParameterValue(6, eepromparameters(6))
         ' Word 195 is written after the model branches so the value sent is the one rebuilt from
         ' zero above.
-        ChangeParameterValue(195, CShort(eepromparameters(195)))
+        ChangeParameterValue(195, eepromparameters(195))
 
         ' "W-WH Commercial" gets the same 2500 as the default branch but without the L5/L6
         ' sequence.
@@ -1459,7 +1457,7 @@ Partial Public Class frmConfiguration
 
         ' Matching models also get 138 to 149, continuing the 4, 40, 0 pattern of 132 to 137;
         ' other models leave them as they were.
-        If ModelSeriesDropBox.SelectedItem = "ATW2" Or ModelSeriesDropBox.SelectedItem = "ATWC - Future USe" Then
+        If ModelSeriesDropBox.SelectedItem = "ATW2" Or ModelSeriesDropBox.SelectedItem = "ATWC - Future Use" Then
             ChangeParameterValue(138, 4)
             ChangeParameterValue(139, 40)
             ChangeParameterValue(140, 0)

@@ -426,12 +426,12 @@ Partial Public Class frmConfiguration
         Dim NumLO, NumHI As Short
         Dim IDnumber As Integer
         If IsNumeric(InstanceNo.Text) Then
-            ' A value below 1 is raised to 1. Non-numeric text writes nothing, but parameters are
-            ' still read back.
+            ' A value below 1 is raised to 1 and one above 4194303 lowered to it. Non-numeric text
+            ' writes nothing, but parameters are still read back.
             If InstanceNo.Text < 1 Then
                 InstanceNo.Text = 1
             ElseIf InstanceNo.Text > 4194303 Then
-                InstanceNo.Text = 24
+                InstanceNo.Text = 4194303
             End If
             IDnumber = InstanceNo.Text
             ' The 32-bit instance is split into two 16-bit words. On little-endian Windows, offset

@@ -60,7 +60,7 @@ Partial Public Class frmConfiguration
                     ' The bit is set locally first, then the whole word 195 is written back.
                     ' Swapping these two lines would send the old value.
                     SetBitParameter(195, 5)
-                    ChangeParameterValue(195, CShort(eepromparameters(195)))
+                    ChangeParameterValue(195, eepromparameters(195))
                 Else
                     IDFLowConfigText.Text = "Device Fail"
                     IDFLowConfigText.ForeColor = Color.Red
@@ -79,9 +79,7 @@ Partial Public Class frmConfiguration
         ' Bit 6 is the same bit that a successful detector configuration sets. Pressing this
         ' button again clears it.
         u = ToggleBitParameter(195, 6)
-        ' With default overflow checking, CShort throws OverflowException if u is above 32767,
-        ' that is, if bit 15 of parameter 195 is set.
-        ChangeParameterValue(195, CShort(u))
+        ChangeParameterValue(195, u)
         SendReadParameters()
 
         DetectorConfigText.Text = "Ready"
@@ -145,7 +143,7 @@ Partial Public Class frmConfiguration
                     DetectorConfigText.Text = "Device OK"
                     DetectorConfigText.ForeColor = Color.Green
                     SetBitParameter(195, 6)
-                    ChangeParameterValue(195, CShort(eepromparameters(195)))
+                    ChangeParameterValue(195, eepromparameters(195))
                 Else
                     DetectorConfigText.Text = "Device Fail"
                     DetectorConfigText.ForeColor = Color.Red
@@ -163,7 +161,7 @@ Partial Public Class frmConfiguration
         Dim u As UInt16
         ' Bit 7 of parameter 195. This is a toggle, so each click flips the current state.
         u = ToggleBitParameter(195, 7)
-        ChangeParameterValue(195, CShort(u))
+        ChangeParameterValue(195, u)
         SendReadParameters()
     End Sub
 

@@ -40,6 +40,9 @@ Partial Class frmConfiguration
         IndoorLoopPanel.Location = New System.Drawing.Point(202, 8)
         FluidTypeLabel.Location = New System.Drawing.Point(21, 30)
         FluidMixtureLabel.Location = New System.Drawing.Point(11, 58)
+        ' Series 1 hides these port labels and limits; every other series shows them.
+        I_OUT_MinLabel.Visible = True : I_OUT_Min.Visible = True : OutdoorPortLabel.Visible = True : OutdoorUnitsLabel.Visible = True
+        O_OUT_MaxLabel.Visible = True : O_OUT_Max.Visible = True : O_OUT_MinLabel.Visible = True : O_OUT_Min.Visible = True
 
 
         ' Unit_Model 20 or 21 allows a shorter minimum of 4 against 6 for the rest. Raising
@@ -677,7 +680,7 @@ Partial Class frmConfiguration
                 ' model_refrigerant exactly for the stored refrigerant to be selected.
                 If eepromparameters(2) = 4 Then
                     RefrigerantTypeDropBox.Items.Add("R134a")
-                    RefrigerantTypeDropBox.Items.Add("R513b")
+                    RefrigerantTypeDropBox.Items.Add("R513a")
                 Else
                     RefrigerantTypeDropBox.Items.Add("R410a")
                     RefrigerantTypeDropBox.Items.Add("R454b")
@@ -701,11 +704,11 @@ Partial Class frmConfiguration
                 LPSMaxCount.Maximum = 2
                 'added 1/11/2017
                 If eepromparameters(2) = 4 Then
-                    LPSIgnoreOnStartHeat.Maximum = 90
+                    LPSIgnoreOnStartCool.Maximum = 90
                 Else
                     LPSIgnoreOnStartCool.Maximum = 45
                 End If
-                LPSIgnoreOnStartCool.Maximum = 90
+                LPSIgnoreOnStartHeat.Maximum = 90
                 FluidSelectionGroup.Visible = False
 
                 PM1EnableButton.Enabled = True : PM2EnableButton.Enabled = False

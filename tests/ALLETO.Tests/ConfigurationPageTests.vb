@@ -64,4 +64,14 @@ Public Class ConfigurationPageTests
         Assert.Equal("M1 Stash", page.ModelSeriesDropBox.Text)
     End Sub
 
+    <Fact>
+    Public Sub EachSeriesSetsItsOwnLimitsAndRefrigerants()
+        Dim page As frmConfiguration = ConfigurationPage(0, 1)
+        Answer(0, 13, 2, 3)
+        Assert.True(page.O_OUT_Max.Visible)
+        Assert.Equal({45D, 90D}, {page.LPSIgnoreOnStartCool.Maximum, page.LPSIgnoreOnStartHeat.Maximum})
+        Answer(0, 13, 2, 4, 3, 7)
+        Assert.Equal("R513a", page.RefrigerantTypeDropBox.Text)
+    End Sub
+
 End Class

@@ -13,9 +13,16 @@ Public Class ConfigurationSettingsTests
     <Fact>
     Public Sub SeriesPresetSendsItsBatchThenShowsTheNewSeries()
         Dim page As frmConfiguration = ConfigurationPage(8, &HC00)
+        Dim alarms As frmAlarms = ALLETO.My.MyProject.Forms.frmAlarms
+        Dim resets As Integer = 0
+        alarms.Show()
+        AddHandler alarms.ResetStage1Button.Click, Sub() resets += 1
+        AddHandler alarms.ResetStage2Button.Click, Sub() resets += 2
         page.ModelSeriesDropBox.SelectedIndex = 13
         Raise(page.ModelSeriesDropBox, "SelectionChangeCommitted")
         Dim lines() As String = Sent()
+        Assert.Equal(3, resets)
+        Assert.False(alarms.Visible)
         Assert.Equal("WP 80 15", lines(0))
         Assert.Contains("WP 0 17", lines)
         Assert.Contains("WN 2 AI2", lines)
@@ -33,6 +40,16 @@ Public Class ConfigurationSettingsTests
         Assert.True(page.ConfigurationTabs.Enabled)
         Assert.Equal("Configuration Page", page.Text)
         Assert.Equal("W", page.ModelSeriesDropBox.Text)
+        ' The future-use models get the presets named for them; simulation mode (P6 bit 15) stays set.
+        eepromparameters(6) = &H8000
+        page.ModelSeriesDropBox.SelectedItem = "ATWC - Future Use"
+        Raise(page.ModelSeriesDropBox, "SelectionChangeCommitted")
+        lines = Sent()
+        Assert.Contains("WP 147 4", lines)
+        Assert.True(LastWrite(lines, 6) >= &H8000)
+        page.ModelSeriesDropBox.SelectedItem = "APC - Future Use"
+        Raise(page.ModelSeriesDropBox, "SelectionChangeCommitted")
+        Assert.Contains("WP 12 80", Sent())
     End Sub
 
     <Fact>
