@@ -8,10 +8,8 @@ Partial Public Class frmConfiguration
 
         Dim Prompt1 As String = "Proceed with firmware update?  PC APP will automatically disconnect from JALNODEX GEN2 control board."
         Dim BoxTitle1 As String = "Preparing Firmware Update"
-        ' OkCancel (1) Or AbortRetryIgnore (2) gives 3, the Yes/No/Cancel buttons, which is why
-        ' the result is tested against vbYes; Critical (16) Or Question (32) gives 48, the
-        ' exclamation icon.
-        Dim ButtonStyle1 As MsgBoxStyle = MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Critical Or MsgBoxStyle.Question Or MsgBoxStyle.MsgBoxSetForeground
+        ' Yes/No/Cancel buttons, so the result is tested against vbYes.
+        Dim ButtonStyle1 As MsgBoxStyle = MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Exclamation Or MsgBoxStyle.MsgBoxSetForeground
         Dim SendPOR As MsgBoxResult
         SendPOR = MsgBox(Prompt1, ButtonStyle1, BoxTitle1)
 
@@ -55,7 +53,7 @@ Partial Public Class frmConfiguration
         Dim Prompt1 As String = "Proceed with Power On Reset?  PC APP will automatically disconnect from JALNODEX GEN2 control board."
         Dim BoxTitle1 As String = "Preparing for Power On Reset"
         ' Same combination as in Firmware_Update: Yes/No/Cancel buttons with the exclamation icon.
-        Dim ButtonStyle1 As MsgBoxStyle = MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Critical Or MsgBoxStyle.Question Or MsgBoxStyle.MsgBoxSetForeground
+        Dim ButtonStyle1 As MsgBoxStyle = MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Exclamation Or MsgBoxStyle.MsgBoxSetForeground
         Dim SendPOR As MsgBoxResult
         SendPOR = MsgBox(Prompt1, ButtonStyle1, BoxTitle1)
 
