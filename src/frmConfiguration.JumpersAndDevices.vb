@@ -304,7 +304,7 @@ Partial Public Class frmConfiguration
         DelayChangeReadParameters()
     End Sub
 
-    Private Function SetDischargeControlLimits()
+    Private Sub SetDischargeControlLimits()
 
         ' Indexes 0 and 6, and any index not listed, use the 225 to 475 range. Indexes 1 to 5, 7
         ' and 8 use 150 to 350. NumericUpDown pulls its current Value into the new range.
@@ -320,7 +320,7 @@ Partial Public Class frmConfiguration
                 DischargeControl.Minimum = 225
         End Select
 
-    End Function
+    End Sub
 
     Private Sub BACNetBaudrateDropBox_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BACNetBaudrateDropBox.SelectionChangeCommitted
         ' Index 0 is not accepted and is moved to 1, so P128 never gets 0 from this list.
@@ -375,7 +375,7 @@ Partial Public Class frmConfiguration
                     ' 32768 is handled on its own because 65536 - 32768 = 32768 does not fit in a
                     ' Short. Negating it directly gives -32768, the same 0x8000 pattern.
                     If SerNum = 32768 Then
-                        Num = CShort(SerNum * (-1))
+                        Num = SerNum * (-1)
                     Else
                         Dim Magnitude As Short = 65536 - SerNum
                         Num = Magnitude * (-1)

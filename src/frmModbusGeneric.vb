@@ -37,7 +37,7 @@ Public Class frmModbusGeneric
 
     Private Sub Setpoints_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Address.KeyPress
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = vbCr Then
             e.Handled = True
             Me.Validate()
 
@@ -51,7 +51,7 @@ Public Class frmModbusGeneric
 
         ElseIf e.KeyChar = "." Then
             e.KeyChar = e.KeyChar     ' DECIMAL POINT IS OK
-        ElseIf e.KeyChar = Chr(8) Then
+        ElseIf e.KeyChar = vbBack Then
             e.KeyChar = e.KeyChar     ' BACKSPACE IS OK
         ElseIf e.KeyChar = "-" Then
             e.KeyChar = e.KeyChar     ' MINUS SIGN IS OK
@@ -98,7 +98,7 @@ Public Class frmModbusGeneric
             Case 1
                 ChangeParameterValue(197, 1)
             Case 2
-                ChangeParameterValue(197, &H2)
+                ChangeParameterValue(197, 2)
             Case Else
                 ChangeParameterValue(197, 2)
         End Select
@@ -127,7 +127,7 @@ Public Class frmModbusGeneric
             MBqty = Val(ReadRegisterQuantity.Text)
         End If
 
-        If CType(MBqty, Double) = 0 Then
+        If MBqty = 0 Then
             GoTo jump1
         End If
 
@@ -177,8 +177,6 @@ jump1:
 
         Dim myCommand As String
         Dim myRegisterValue As String
-        Dim ua, ub As Int16
-        Dim uc As Int32
 
         If RegisterOffset.SelectedIndex = 0 Then
             myRegisterValue = WriteRegister.Text
