@@ -269,11 +269,11 @@ Partial Public Class frmConfiguration
         DelayChangeReadParameters()
     End Sub
 
-    Private Sub CLPSIgnoreOnStartHeat_MouseUp(sender As Object, e As EventArgs) Handles LPSIgnoreOnStartHeat.MouseUp
+    Private Sub LPSIgnoreOnStartHeat_MouseUp(sender As Object, e As EventArgs) Handles LPSIgnoreOnStartHeat.MouseUp
         DelayChangeReadParameters()
     End Sub
 
-    Private Sub CLPSIgnoreOnStartCool_MouseUp(sender As Object, e As EventArgs) Handles LPSIgnoreOnStartCool.MouseUp
+    Private Sub LPSIgnoreOnStartCool_MouseUp(sender As Object, e As EventArgs) Handles LPSIgnoreOnStartCool.MouseUp
         DelayChangeReadParameters()
     End Sub
 

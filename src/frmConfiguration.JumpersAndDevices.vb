@@ -90,7 +90,7 @@ Partial Public Class frmConfiguration
     '                       DROP BOX JUMPER FUNCTIONS
     '                            BIT 14 Y2Cool Disabled
     '--------------------------------------------------------------------------
-    Private Sub JumperY2CoolDisabledSelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Y2CoolDisabledDropBox.SelectionChangeCommitted
+    Private Sub JumperY2CoolDisabled_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Y2CoolDisabledDropBox.SelectionChangeCommitted
         Dim Value As UInt16
         If Y2CoolDisabledDropBox.SelectedIndex = 0 Then
             Value = ClearBitParameter(6, 14)    'clear bit 14
@@ -335,7 +335,7 @@ Partial Public Class frmConfiguration
         SendReadParameters()
     End Sub
 
-    Private Sub KeyPress1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles InstanceNo.KeyPress, MACAddress.KeyPress, Ser_YY.KeyPress
+    Private Sub ValidateOnEnter_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles InstanceNo.KeyPress, MACAddress.KeyPress, Ser_YY.KeyPress
         ' Enter is consumed and Validate runs, so the field's Validating handler writes the value
         ' without leaving the box.
         If e.KeyChar = vbCr Then
@@ -344,7 +344,7 @@ Partial Public Class frmConfiguration
         End If
     End Sub
 
-    Private Sub KeyPress2(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Ser_MM.KeyPress, Ser_Num.KeyPress
+    Private Sub TabOnEnter_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Ser_MM.KeyPress, Ser_Num.KeyPress
         ' Enter acts as Tab here and moves focus on. These two fields write nothing themselves.
         If e.KeyChar = vbCr Then
             e.Handled = True
@@ -407,7 +407,7 @@ Partial Public Class frmConfiguration
         SendReadParameters()
     End Sub
 
-    Private Sub MACAdress_Validating(ByVal sender As Object, ByVal e As System.EventArgs) Handles MACAddress.Validating
+    Private Sub MACAddress_Validating(ByVal sender As Object, ByVal e As System.EventArgs) Handles MACAddress.Validating
         If IsNumeric(MACAddress.Text) Then
             ' The MAC address is clamped to 1..125 before it is stored in P127. Non-numeric text
             ' is left as typed and not written.

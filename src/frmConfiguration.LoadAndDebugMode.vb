@@ -62,7 +62,7 @@ Partial Public Class frmConfiguration
     ''' <summary>
     ''' Debug mode has no menu entry; it opens only through a double-click on SC_DebugLabel.
     ''' </summary>
-    Private Sub DebugButton_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SC_DebugLabel.DoubleClick
+    Private Sub SC_DebugLabel_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SC_DebugLabel.DoubleClick
         DebugMode()
     End Sub
     ''' <summary>

@@ -137,7 +137,7 @@ Partial Public Class frmConfiguration
     ''' PerformClick has no effect on a disabled button, so it is enabled just long enough to
     ''' disconnect. It is then disabled so the user cannot reconnect before PORTimer fires.
     ''' </summary>
-    Private Sub DisconnectTimerPOR_Tick(sender As Object, e As EventArgs) Handles PORDisconnectTimer.Tick
+    Private Sub PORDisconnectTimer_Tick(sender As Object, e As EventArgs) Handles PORDisconnectTimer.Tick
         PORDisconnectTimer.Enabled = False	'stop timer
         frmJALNODEXMain.ConnectButton.Enabled = True
         frmJALNODEXMain.ConnectButton.PerformClick()	'disconnect
@@ -148,7 +148,7 @@ Partial Public Class frmConfiguration
     Private Sub PORTimer_Tick(sender As Object, e As EventArgs) Handles PORTimer.Tick
         Dim Title As String = "Power On Reset"
         PORTimer.Enabled = False		'diable poring timer
-        ' This ends the lockout set in DisconnectTimerPOR_Tick.
+        ' This ends the lockout set in PORDisconnectTimer_Tick.
         frmJALNODEXMain.ConnectButton.Enabled = True
         MsgBox("JALNODEX GEN2 Control board has been reset, you may now reconnect PC APP.", MsgBoxStyle.MsgBoxSetForeground, Title)
     End Sub
@@ -160,14 +160,14 @@ Partial Public Class frmConfiguration
         SplitParamTimer.Enabled = False
         SplitParamTimerRunning = False
     End Sub
-    Private Sub Me_Click(sender As Object, e As EventArgs) Handles SystemConfigurationTab.Click
+    Private Sub SystemConfigurationTab_Click(sender As Object, e As EventArgs) Handles SystemConfigurationTab.Click
         Me.BringToFront()
     End Sub
 
     ''' <summary>
     ''' A double-click raises Click first, so BringToFront runs just before SendToBack.
     ''' </summary>
-    Private Sub Me_DoubleClick(sender As Object, e As EventArgs) Handles SystemConfigurationTab.DoubleClick
+    Private Sub SystemConfigurationTab_DoubleClick(sender As Object, e As EventArgs) Handles SystemConfigurationTab.DoubleClick
         Me.SendToBack()
     End Sub
 

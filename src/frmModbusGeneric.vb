@@ -35,7 +35,7 @@ Public Class frmModbusGeneric
 
     End Sub
 
-    Private Sub Setpoints_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Address.KeyPress
+    Private Sub Address_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Address.KeyPress
 
         If e.KeyChar = vbCr Then
             e.Handled = True
