@@ -119,6 +119,8 @@ Module Board
         StandIn.Clear()
         Messages.Clear()
         For Each page As Form In MainWindow().MdiChildren
+            ' A closed Configuration Page's timers tick on: none that a test started may reach the next test.
+            page.GetType().GetField("components", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(page).Dispose()
             page.Close()
         Next
         CommandQueue.Clear()
